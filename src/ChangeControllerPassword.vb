@@ -1,0 +1,42 @@
+Option Compare Text
+
+Public Class ChangeControllerPassword
+
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Dim strPassword As String
+
+        'Check to see if the Password is Enabled / Disabled
+        strPassword = "$c"
+        ' Command is "$c", a 1/0 enabled flag, then four digits; enabled with 42 gives "$c10042".
+        If pwEnabledBtn.Checked Then
+            strPassword = strPassword & "1"
+        Else
+            strPassword = strPassword & "0"
+        End If
+
+        ' Empty or non-numeric text sends 0000 and leaves the stored password unchanged.
+        If IsNumeric(contPasswordBox.Text) Then
+            strPassword = strPassword & contPasswordBox.Text.PadLeft(4, "0"c)
+            ControllerPassword.controllerPassword = contPasswordBox.Text.PadLeft(4, "0"c)
+        Else
+            strPassword = strPassword & "0000"
+        End If
+
+        GetData.strResponse(0) = CStr(GetData.writeComm(strPassword))
+
+        ' Only the reply "$c5" closes the dialog; any other reply keeps it open.
+        If GetData.strResponse(0) = "$c5" Then
+            MainActivity.updatingInfo = False
+            Me.Dispose()
+        Else
+            MessageBox.Show("Output Range Error: ", "Output Error", MessageBoxButtons.OK)
+        End If
+
+
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        MainActivity.updatingInfo = False
+        Me.Dispose()
+    End Sub
+End Class

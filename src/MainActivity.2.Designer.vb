@@ -1,0 +1,56 @@
+Partial Class MainActivity
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents SendAlarmEnables As System.Windows.Forms.Button
+    Friend WithEvents SealFailEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents SpareEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents pumpAlmLabel As System.Windows.Forms.Label
+    Friend WithEvents ContactFailEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents OverTempEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents p3HOA As System.Windows.Forms.GroupBox
+    Friend WithEvents p3Auto As System.Windows.Forms.RadioButton
+    Friend WithEvents p3Off As System.Windows.Forms.RadioButton
+    Friend WithEvents p3Hand As System.Windows.Forms.RadioButton
+    Friend WithEvents p2HOA As System.Windows.Forms.GroupBox
+    Friend WithEvents p2Auto As System.Windows.Forms.RadioButton
+    Friend WithEvents p2Hand As System.Windows.Forms.RadioButton
+    Friend WithEvents p2Off As System.Windows.Forms.RadioButton
+    Friend WithEvents p1HOA As System.Windows.Forms.GroupBox
+    Friend WithEvents p1Hand As System.Windows.Forms.RadioButton
+    Friend WithEvents p1Off As System.Windows.Forms.RadioButton
+    Friend WithEvents p1Auto As System.Windows.Forms.RadioButton
+    Friend WithEvents p2LED As System.Windows.Forms.PictureBox
+    Friend WithEvents p3LED As System.Windows.Forms.PictureBox
+    Friend WithEvents p1LED As System.Windows.Forms.PictureBox
+    Friend WithEvents p2ErrorLbl As System.Windows.Forms.Label
+    Friend WithEvents p3ErrorLbl As System.Windows.Forms.Label
+    Friend WithEvents p1ErrorLbl As System.Windows.Forms.Label
+    Friend WithEvents rstRunTime3 As System.Windows.Forms.Button
+    Friend WithEvents rstRunTime2 As System.Windows.Forms.Button
+    Friend WithEvents rstRunTime1 As System.Windows.Forms.Button
+    Friend WithEvents p3RunTimeLbl As System.Windows.Forms.Label
+    Friend WithEvents p2RunTimeLbl As System.Windows.Forms.Label
+    Friend WithEvents p1RunTimeLbl As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents almLED As System.Windows.Forms.PictureBox
+    Friend WithEvents InterfaceTab As System.Windows.Forms.TabPage
+    Friend WithEvents lvlTextBox As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cfHOAOn As System.Windows.Forms.RadioButton
+    Friend WithEvents cfHOAOff As System.Windows.Forms.RadioButton
+    Friend WithEvents miscSendBtn As System.Windows.Forms.Button
+    Friend WithEvents GroupBox8 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents autoResetOn As System.Windows.Forms.RadioButton
+    Friend WithEvents autoResetOff As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox7 As System.Windows.Forms.GroupBox
+    Friend WithEvents floatCorrectOn As System.Windows.Forms.RadioButton
+    Friend WithEvents floatCorrectOff As System.Windows.Forms.RadioButton
+    Friend WithEvents GroupBox6 As System.Windows.Forms.GroupBox
+    Friend WithEvents sendSetPointsBtn As System.Windows.Forms.Button
+End Class

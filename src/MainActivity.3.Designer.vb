@@ -1,0 +1,56 @@
+Partial Class MainActivity
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents alarmTextBox As TextBox
+    Friend WithEvents lag2TextBox As TextBox
+    Friend WithEvents lag1TextBox As TextBox
+    Friend WithEvents leadTextBox As TextBox
+    Friend WithEvents stopTextBox As TextBox
+    Friend WithEvents lblAlarm As Label
+    Friend WithEvents lblLag2 As Label
+    Friend WithEvents lblLag1 As Label
+    Friend WithEvents lblLead As Label
+    Friend WithEvents lblStop As Label
+    Friend WithEvents sndInRngBtn As Button
+    Friend WithEvents lblAinZeroUnit As Label
+    Friend WithEvents lblAinRangeUnit As Label
+    Friend WithEvents aInZeroBox As TextBox
+    Friend WithEvents aInRangeBox As TextBox
+    Friend WithEvents Label14 As Label
+    Friend WithEvents Label13 As Label
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents unitsSendBtn As Button
+    Friend WithEvents lblMeasureUnits As Label
+    Friend WithEvents unitsBox As ComboBox
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents pumpOffDelayTime As TextBox
+    Friend WithEvents pumpDelayTime As TextBox
+    Friend WithEvents Label16 As Label
+    Friend WithEvents pumpLeadCombo As ComboBox
+    Friend WithEvents Label15 As Label
+    Friend WithEvents pumpUpDownBox As ComboBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents numPumpsBox As ComboBox
+    Friend WithEvents btnSendMode As Button
+    Friend WithEvents lblInputMode As Label
+    Friend WithEvents ModeBox As ComboBox
+    Friend WithEvents TableLayoutPanel1 As TableLayoutPanel
+    Friend WithEvents boxContTime As Label
+    Friend WithEvents lblContDate As Label
+    Friend WithEvents lblContTime As Label
+    Friend WithEvents boxContDate As Label
+    Friend WithEvents mainTabControl As TabControl
+    Friend WithEvents Alarm2TextBox As TextBox
+    Friend WithEvents Alarm2 As Label
+    Friend WithEvents WaterBlendingOptBox As Panel
+    Friend WithEvents Label6 As Label
+    Friend WithEvents Label7 As Label
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Pump3LimitHour As TextBox
+    Friend WithEvents Pump2LimitHour As TextBox
+    Friend WithEvents Pump1LimitHour As TextBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents SaveLimitTimes As Button
+End Class

@@ -1,0 +1,5 @@
+Partial Public Class MainActivity
+
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,344 @@
+Option Compare Text
+Imports System
+Imports System.Net.Sockets
+Imports System.IO
+Imports System.IO.Ports
+Partial Public Class MainActivity
+    Inherits System.Windows.Forms.Form
+
+    Private Sub readLogFile(file As String)
+        Dim lineArray(8) As String
+        Dim line As String
+        Dim index As Integer = 0
+        For Each line In IO.File.ReadAllLines(file)
+            ' Each line must split into at least eight fields or the copy below throws; alarmLogs
+            ' must already have a row for every line read.
+            lineArray = line.Split(separator)
+            ' A line whose first field is empty ends the read, and any lines after it are ignored.
+            If (lineArray(0).Equals("")) Then
+                Exit For
+            End If
+            alarmLogs(index, 0) = lineArray(0)
+            alarmLogs(index, 1) = lineArray(1)
+            alarmLogs(index, 2) = lineArray(2)
+            alarmLogs(index, 3) = lineArray(3)
+            alarmLogs(index, 4) = lineArray(4)
+            alarmLogs(index, 5) = lineArray(5)
+            alarmLogs(index, 6) = lineArray(6)
+            alarmLogs(index, 7) = lineArray(7)
+            index += 1
+        Next
+        ' Row 0 is neither counted nor shown; entries are rows 1 to index - 1.
+        logTextBox.Text = "There are " + (index - 1).ToString() + " log entries." + System.Environment.NewLine
+        logTextBox.Text += System.Environment.NewLine
+        For i = 1 To (index - 1)
+            logTextBox.Text += alarmLogs(i, 0) + ": " + alarmLogs(i, 1)
+            logTextBox.Text += System.Environment.NewLine
+            ' The month field is 1 to 12 and picks monthStr(0) to monthStr(11); a non-numeric
+            ' field gives Val 0 and index -1, which throws.
+            logTextBox.Text += monthStr(Val(alarmLogs(i, 2)) - 1) + ", "
+            ' The year field holds two digits shown after "20", so "24" prints as 2024.
+            logTextBox.Text += alarmLogs(i, 3) + " 20"
+            logTextBox.Text += alarmLogs(i, 4) + "   "
+            logTextBox.Text += alarmLogs(i, 5) + ":"
+            logTextBox.Text += alarmLogs(i, 6) + ":"
+            logTextBox.Text += alarmLogs(i, 7) + System.Environment.NewLine
+            logTextBox.Text += System.Environment.NewLine
+        Next
+    End Sub
+
+    Private Sub selectAllLogs_Click() Handles SelectAllToolStripMenuItem.Click
+        logTextBox.Focus()
+        logTextBox.SelectAll()
+    End Sub
+
+    Private Sub copy_Click() Handles CopyToolStripMenuItem.Click
+        System.Windows.Forms.Clipboard.SetText(logTextBox.SelectedText)
+    End Sub
+
+    Private Sub menuPassword_Click() Handles ToolStripMenu_Password.Click
+        'restore the window to the old password
+        ChangeControllerPassword.contPasswordBox.Text = ControllerPassword.controllerPassword
+        updatingInfo = True
+        ChangeControllerPassword.Show()
+    End Sub
+
+    Private Sub toolStripMenuAlarmEnable_Click()
+        Dim response(2) As String
+        Dim enableBytes(2) As Byte
+        response(0) = write2Controller_Response("n" + vbCr)
+        ' The reply must hold at least nine characters: three 3-digit decimal fields, one per
+        ' pump, e.g. "013005000" gives 13, 5 and 0. A field above 255 overflows the Byte.
+        enableBytes(0) = Val(response(0).Substring(0, 3))
+        enableBytes(1) = Val(response(0).Substring(3, 3))
+        enableBytes(2) = Val(response(0).Substring(6, 3))
+
+        ' List item 0 reads bit 2, item 1 bit 3, item 2 bit 1 and item 3 bit 0, the same bit
+        ' weights 4, 8, 2 and 1 that sendAlmEnables builds from its checkboxes; keep both in step.
+        AlarmEnable.Pump1Alarms.SetItemChecked(3, ExamineBit(enableBytes(0), 0))
+        AlarmEnable.Pump1Alarms.SetItemChecked(2, ExamineBit(enableBytes(0), 1))
+        AlarmEnable.Pump1Alarms.SetItemChecked(1, ExamineBit(enableBytes(0), 3))
+        AlarmEnable.Pump1Alarms.SetItemChecked(0, ExamineBit(enableBytes(0), 2))
+
+        AlarmEnable.Pump2Alarms.SetItemChecked(3, ExamineBit(enableBytes(1), 0))
+        AlarmEnable.Pump2Alarms.SetItemChecked(2, ExamineBit(enableBytes(1), 1))
+        AlarmEnable.Pump2Alarms.SetItemChecked(1, ExamineBit(enableBytes(1), 3))
+        AlarmEnable.Pump2Alarms.SetItemChecked(0, ExamineBit(enableBytes(1), 2))
+
+        AlarmEnable.Pump3Alarms.SetItemChecked(3, ExamineBit(enableBytes(2), 0))
+        AlarmEnable.Pump3Alarms.SetItemChecked(2, ExamineBit(enableBytes(2), 1))
+        AlarmEnable.Pump3Alarms.SetItemChecked(1, ExamineBit(enableBytes(2), 3))
+        AlarmEnable.Pump3Alarms.SetItemChecked(0, ExamineBit(enableBytes(2), 2))
+
+        ' Lists for unused pumps are disabled, not hidden, and still get the checks read from the
+        ' reply.
+        If numOfPumps < 3 Then
+            AlarmEnable.Pump3Alarms.Enabled = False
+        Else
+            AlarmEnable.Pump3Alarms.Enabled = True
+        End If
+        If numOfPumps < 2 Then
+            AlarmEnable.Pump2Alarms.Enabled = False
+        Else
+            AlarmEnable.Pump2Alarms.Enabled = True
+        End If
+
+        AlarmEnable.Show()
+    End Sub
+
+    Function SetBit(ByVal [Byte] As Integer, ByVal Bit As Integer)
+        ' 2 ^ Bit is a Double converted to Integer, so Bit must stay 0 to 30. E.g. SetBit(5, 1)
+        ' gives 7. No return type is declared, so the result is an Object.
+        Dim value As Integer = (2 ^ Bit)
+        [Byte] = [Byte] Or value
+        Return [Byte]
+    End Function
+
+    Function ClearBit(ByVal [Byte] As Integer, ByVal Bit As Integer)
+        Dim value As Integer = (2 ^ Bit)
+        ' E.g. ClearBit(7, 0) gives 6.
+        [Byte] = [Byte] And Not value
+        Return [Byte]
+    End Function
+
+    ''' <summary>
+    ''' Returns Integer, so a set bit comes back as -1 (True converted) and a clear bit as 0;
+    ''' SetItemChecked turns -1 back into True. E.g. ExamineBit(13, 2) is -1 because 13 is 1101 in
+    ''' binary.
+    ''' </summary>
+    Function ExamineBit(ByVal [Byte] As Integer, ByVal Bit As Integer) As Integer
+        Dim value As Integer = 2 ^ Bit
+        Return (([Byte] And value) > 0)
+    End Function
+
+    Sub arrangeSetPoints()
+        ' Slots are 30 px apart starting at y 20; each text box sits at x 70, 3 px above its
+        ' label.
+        Dim index As Integer = pumpUpDownBox.SelectedIndex
+
+        Dim stopLoc = New System.Drawing.Point(10, 20)
+        Dim stopTextLoc = New System.Drawing.Point(70, 17)
+
+        Dim lead2Loc = New System.Drawing.Point(10, 50)
+        Dim lead2TextLoc = New System.Drawing.Point(70, 47)
+
+        Dim lead1Loc = New System.Drawing.Point(10, 80)
+        Dim lead1TextLoc = New System.Drawing.Point(70, 77)
+
+        Dim alarmLoc = New System.Drawing.Point(10, 110)
+        Dim alarmTextLoc = New System.Drawing.Point(70, 107)
+
+        Dim alarm2Loc = New System.Drawing.Point(10, 140)
+        Dim alarm2TextLoc = New System.Drawing.Point(70, 137)
+
+        Dim pump1AutoLoc = New System.Drawing.Point(10, 170)
+        Dim pump1AutoTextLoc = New System.Drawing.Point(70, 167)
+
+        ' Visibility is reset to shown first so that a larger pump count brings back fields hidden
+        ' earlier.
+        lblLag2.Visible = True
+        lag2TextBox.Visible = True
+        If numOfPumps < 3 Then
+            lblLag2.Visible = False
+            lag2TextBox.Visible = False
+        End If
+        lblLag1.Visible = True
+        lag1TextBox.Visible = True
+        If numOfPumps < 2 Then
+            lblLag1.Visible = False
+            lag1TextBox.Visible = False
+        End If
+        ' String.Equals is ordinal and case-sensitive regardless of Option Compare Text, and
+        ' throws if specialController is Nothing.
+        If (specialController.Equals("E1218")) Then
+            lag1TextBox.Enabled = False
+            lag2TextBox.Enabled = False
+            Alarm2.Visible = True
+            Alarm2TextBox.Visible = True
+        Else
+            If (numOfPumps < 2) Then
+                lag1TextBox.Enabled = True
+            End If
+            If (numOfPumps < 3) Then
+                lag2TextBox.Enabled = True
+            End If
+            Alarm2.Visible = False
+            Alarm2TextBox.Visible = False
+        End If
+        'pump 1
+        If (index = 0) Then
+            ' Index 0 order from the top: alarm, lag 2, lag 1, lead, stop, alarm 2.
+            lblAlarm.Location = stopLoc
+            alarmTextBox.Location = stopTextLoc
+
+            lblLag2.Location = lead2Loc
+            lag2TextBox.Location = lead2TextLoc
+
+            lblLag1.Location = lead1Loc
+            lag1TextBox.Location = lead1TextLoc
+
+            lblLead.Location = alarmLoc
+            leadTextBox.Location = alarmTextLoc
+
+            lblStop.Location = alarm2Loc
+            stopTextBox.Location = alarm2TextLoc
+
+            Alarm2.Location = pump1AutoLoc
+            Alarm2TextBox.Location = pump1AutoTextLoc
+            ' Each missing pump removes a lag field, so the fields below it move up one slot.
+            If (numOfPumps < 3) Then
+                lblLag1.Location = lead2Loc
+                lag1TextBox.Location = lead2TextLoc
+
+                lblLead.Location = lead1Loc
+                leadTextBox.Location = lead1TextLoc
+
+                lblStop.Location = alarmLoc
+                stopTextBox.Location = alarmTextLoc
+
+                Alarm2.Location = alarm2Loc
+                Alarm2TextBox.Location = alarm2TextLoc
+                If (numOfPumps < 2) Then
+                    lblLead.Location = lead2Loc
+                    leadTextBox.Location = lead2TextLoc
+
+                    lblStop.Location = lead1Loc
+                    stopTextBox.Location = lead1TextLoc
+
+                    Alarm2.Location = alarmLoc
+                    Alarm2TextBox.Location = alarmTextLoc
+                End If
+            End If
+        Else 'The rest of the pumps
+            ' Other indexes, from the top: stop, lead, lag 1, lag 2, alarm; alarm moves up as lag
+            ' fields drop out.
+            lblStop.Location = stopLoc
+            stopTextBox.Location = stopTextLoc
+
+            lblLead.Location = lead2Loc
+            leadTextBox.Location = lead2TextLoc
+
+            lblLag1.Location = lead1Loc
+            lag1TextBox.Location = lead1TextLoc
+
+            lblLag2.Location = alarmLoc
+            lag2TextBox.Location = alarmTextLoc
+
+            lblAlarm.Location = alarm2Loc
+            alarmTextBox.Location = alarm2TextLoc
+            If (numOfPumps < 3) Then
+                lblAlarm.Location = alarmLoc
+                alarmTextBox.Location = alarmTextLoc
+                If (numOfPumps < 2) Then
+                    lblAlarm.Location = lead1Loc
+                    alarmTextBox.Location = lead1TextLoc
+                End If
+            End If
+
+            If (specialController.Equals("E1218")) Then
+                ' For E1218, alarm 2 takes the top slot and every other field moves down one.
+                Alarm2.Location = stopLoc
+                Alarm2TextBox.Location = stopTextLoc
+                lblStop.Location = lead2Loc
+                stopTextBox.Location = lead2TextLoc
+                lblLead.Location = lead1Loc
+                leadTextBox.Location = lead1TextLoc
+                lblLag1.Location = alarmLoc
+                lag1TextBox.Location = alarmTextLoc
+                lblLag2.Location = alarm2Loc
+                lag2TextBox.Location = alarm2TextLoc
+                lblAlarm.Location = pump1AutoLoc
+                alarmTextBox.Location = pump1AutoTextLoc
+                If (numOfPumps < 3) Then
+                    lblAlarm.Location = alarm2Loc
+                    alarmTextBox.Location = alarm2TextLoc
+                    If (numOfPumps < 2) Then
+                        lblAlarm.Location = alarmLoc
+                        alarmTextBox.Location = alarmTextLoc
+                    End If
+                End If
+            End If
+        End If
+    End Sub
+
+    Private Sub sendAlmEnables() Handles SendAlarmEnables.Click
+        Dim val As Integer = 0
+        If (SealFailEnable.Checked = True) Then
+            ' Weights: seal fail 4, over temp 8, contact fail 2, spare 1; e.g. seal fail plus
+            ' spare sends 5.
+            val += 4
+        End If
+        If (OverTempEnable.Checked = True) Then
+            val += 8
+        End If
+        If (ContactFailEnable.Checked = True) Then
+            val += 2
+        End If
+        If (SpareEnable.Checked = True) Then
+            val += 1
+        End If
+        GetData.sendAlarmEnable(val)
+        SendAlarmEnables.Enabled = False
+
+        pumpAlmLabel.ForeColor = Color.Black
+        SealFailEnable.ForeColor = Color.Black
+        OverTempEnable.ForeColor = Color.Black
+        ContactFailEnable.ForeColor = Color.Black
+        SpareEnable.ForeColor = Color.Black
+        SendAlarmEnables.ForeColor = Color.Black
+    End Sub
+
+    Private Sub HandClicked(ByVal sender As Object, ByVal e As EventArgs) Handles p3Auto.Click, p3Off.Click, p3Hand.Click, p2Auto.Click, p2Hand.Click, p2Off.Click, p1Hand.Click, p1Off.Click, p1Auto.Click
+        'Determine which object was clicked and convert it into a string
+        Dim cntrlID As String = sender.Name
+
+        If (ConnectedFlag = True) Then
+            updatingInfo = True
+            ' Under Option Compare Text these string cases match without regard to case. Codes
+            ' sent: "0" off, "1" auto, "2" hand. A name with no case sends nothing.
+            Select Case cntrlID
+                Case "p1Off"
+                    GetData.sendHOA("1", "0")
+                Case "p1Auto"
+                    GetData.sendHOA("1", "1")
+                Case "p1Hand"
+                    GetData.sendHOA("1", "2")
+                Case "p2Off"
+                    GetData.sendHOA("2", "0")
+                Case "p2Auto"
+                    GetData.sendHOA("2", "1")
+                Case "p2Hand"
+                    GetData.sendHOA("2", "2")
+                Case "p3Off"
+                    GetData.sendHOA("3", "0")
+                Case "p3Auto"
+                    GetData.sendHOA("3", "1")
+                Case "p3Hand"
+                    GetData.sendHOA("3", "2")
+            End Select
+        End If
+        ' Cleared whether or not a command was sent.
+        updatingInfo = False
+    End Sub
+
+End Class

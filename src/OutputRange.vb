@@ -1,0 +1,56 @@
+Option Compare Text
+
+Public Class OutputRange
+
+    Private Sub CancelButtonClick() Handles outRngCancel.Click
+        MainActivity.updatingInfo = False
+        Me.Dispose()
+    End Sub
+
+    Private Sub SendButtonClick() Handles outRngSnd.Click
+        Dim strAO As String = "$o"
+
+        If ((MainActivity.specialController.Equals("E1218")) And (MainActivity.unitsBox.SelectedIndex = 5) And (lowOutRange.Text.Contains("'") And lowOutRange.Text.Contains(Chr(34)))) Then
+            'This is for the feet and inches command for low
+            Dim indexOfInch As Integer = lowOutRange.Text.IndexOf("'"c)
+            Dim feetString As String = lowOutRange.Text.Substring(0, indexOfInch)
+            Dim feet As Integer = CInt(feetString)
+            Dim inchString As String = lowOutRange.Text.Substring(indexOfInch + 1, lowOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
+            Dim inch As Integer = CInt(inchString)
+            ' Converts to whole inches, e.g. 5'6" gives 66, sent as "0066".
+            inch += feet * 12
+            strAO = strAO & inch.ToString().PadLeft(4, "0"c)
+
+            'This is for the feet and inches command for high
+            indexOfInch = highOutRange.Text.IndexOf("'"c)
+            feetString = highOutRange.Text.Substring(0, indexOfInch)
+            feet = CInt(feetString)
+            inchString = highOutRange.Text.Substring(indexOfInch + 1, highOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
+            inch = CInt(inchString)
+            inch += (feet * 12)
+            strAO = strAO & inch.ToString().PadLeft(4, "0"c)
+        Else
+
+            ' The decimal point is dropped and the digits left-padded to four, so "12.5" becomes
+            ' "0125"; longer text is not cut.
+            strAO = strAO & lowOutRange.Text.Replace(".", "").PadLeft(4, "0"c)
+            strAO = strAO & highOutRange.Text.Replace(".", "").PadLeft(4, "0"c)
+            ' Removes foot and inch marks from the whole command.
+            strAO = strAO.Replace(Chr(34), "")
+            strAO = strAO.Replace("'", "")
+
+        End If
+
+        GetData.strResponse(0) = GetData.writeComm(strAO)
+        ' Option Compare Text makes this match case-insensitive; any other reply shows the error
+        ' and leaves the dialog open.
+        If (GetData.strResponse(0) = "$o2") Then
+            MainActivity.updatingInfo = False
+            Me.Dispose()
+        Else
+            MessageBox.Show("Output Range Error: ", "Output Error", MessageBoxButtons.OK)
+        End If
+    End Sub
+
+
+End Class
