@@ -328,7 +328,7 @@ Partial Public Class MainActivity
     End Sub
 
     Private Sub About_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click, HelpToolStripButton.Click
-        About.Show()
+        AboutWeb.Show()
     End Sub
 
     Private Sub SetTimeDateToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStrip_SetTimeDate.Click

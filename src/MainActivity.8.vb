@@ -354,7 +354,7 @@ Partial Public Class MainActivity
             End If
         End If
         ' Each open secondary form is disposed here, so none outlives the main window.
-        If About.IsDisposed = False Then : About.Dispose() : End If
+        If AboutWeb.IsDisposed = False Then : AboutWeb.Dispose() : End If
         If AlarmEnable.IsDisposed = False Then : AlarmEnable.Dispose() : End If
         If BootLoader.IsDisposed = False Then : BootLoader.Dispose() : End If
         If CalibrateInput.IsDisposed = False Then : CalibrateInput.Dispose() : End If
