@@ -14,6 +14,15 @@ Public Class ControllerPassword
     Public Shared controllerPassword As String = ""
 
     ''' <summary>
+    ''' While the prompt is open the gated items stay disabled, whatever an earlier controller
+    ''' unlocked.
+    ''' </summary>
+    Private Sub ControllerPassword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        MainActivity.contAuth = False
+        DisableStuff()
+    End Sub
+
+    ''' <summary>
     ''' Only the controller's own password passes; an empty or wrong entry keeps the prompt open.
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
@@ -49,5 +58,6 @@ Public Class ControllerPassword
         MainActivity.ToolStripMenu_Password.Enabled = state
         MainActivity.EnterControllerCalibrationToolStripMenuItem.Enabled = state
         MainActivity.ToolStrip_calOutput.Enabled = state
+        MainActivity.ToolStripMenu_AlarmEnable.Enabled = state
     End Sub
 End Class

@@ -74,9 +74,9 @@ Partial Public Class MainActivity
     ''' </summary>
     Public alarmLogs(127, 7) As String                              'Alarm logs (set to maximum of 128 for now)
     ''' <summary>
-    ''' Holds 15 settings rows (0 to 14) with 8 fields each.
+    ''' Holds 15 settings rows (0 to 14) with 10 fields each, enough for the E1218 cycle limits row.
     ''' </summary>
-    Public settings(14, 7) As String                                'General settings for Model 430 (most of them have dropdown selections)
+    Public settings(14, 9) As String                                'General settings for Model 430 (most of them have dropdown selections)
     ''' <summary>
     ''' Index 0 is January, so a month number from 1 to 12 needs 1 subtracted before lookup.
     ''' </summary>

@@ -26,7 +26,11 @@ Partial Public Class MainActivity
             first = Val(Alarm2TextBox.Text.Substring(inches + 1, second))
 
             setPoints(0) = feet * 12 + first
+        Else
+            setPoints(0) = Val(Alarm2TextBox.Text) * 10
         End If
+        ' An E1218 holds Alarm 2 in slot 0, so the other five move up one slot.
+        Dim slot As Integer = If(specialController.Equals("E1218"), 1, 0)
 
         'Stop
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 And stopTextBox.Text.Contains("'") And stopTextBox.Text.Contains("""") Then
@@ -38,7 +42,7 @@ Partial Public Class MainActivity
             setPoints(1) = feet * 12 + first
         Else
             ' Decimal entry is sent in tenths. For example, 12.5 is sent as 125.
-            setPoints(0) = Val(stopTextBox.Text) * 10
+            setPoints(slot) = Val(stopTextBox.Text) * 10
         End If
 
         'Lead
@@ -50,7 +54,7 @@ Partial Public Class MainActivity
 
             setPoints(2) = feet * 12 + first
         Else
-            setPoints(1) = Val(leadTextBox.Text) * 10
+            setPoints(1 + slot) = Val(leadTextBox.Text) * 10
         End If
 
         'Lag 1
@@ -62,7 +66,7 @@ Partial Public Class MainActivity
 
             setPoints(3) = feet * 12 + first
         Else
-            setPoints(2) = Val(lag1TextBox.Text) * 10
+            setPoints(2 + slot) = Val(lag1TextBox.Text) * 10
         End If
 
         'Lag 2
@@ -74,7 +78,7 @@ Partial Public Class MainActivity
 
             setPoints(4) = feet * 12 + first
         Else
-            setPoints(3) = Val(lag2TextBox.Text) * 10
+            setPoints(3 + slot) = Val(lag2TextBox.Text) * 10
         End If
 
         'Alarm
@@ -86,12 +90,12 @@ Partial Public Class MainActivity
 
             setPoints(5) = feet * 12 + first
         Else
-            setPoints(4) = Val(alarmTextBox.Text) * 10
+            setPoints(4 + slot) = Val(alarmTextBox.Text) * 10
         End If
 
-        ' On an E1218 with feet-inches entry, fields fill slots 0 to 5 in the order Alarm 2, stop,
-        ' lead, lag 1, lag 2, alarm. Otherwise the five fields fill slots 0 to 4 in the order
-        ' stop, lead, lag 1, lag 2, alarm.
+        ' On an E1218, in either unit, fields fill slots 0 to 5 in the order Alarm 2, stop, lead,
+        ' lag 1, lag 2, alarm. Otherwise the five fields fill slots 0 to 4 in the order stop,
+        ' lead, lag 1, lag 2, alarm.
         If specialController.Equals("E1218") Then
             ' Each value is left-padded to four digits, so this string is "$h" plus 24 digits.
             ' PadLeft only pads, so a value above 9999 lengthens its field.
@@ -200,7 +204,7 @@ Partial Public Class MainActivity
     Public Function write2Controller_Response(sendStr As String)
 
         ' Same sequence as write2Controller_noResponse, but keeps and returns the controller's
-        ' reply to the command.
+        ' reply to the command. writeComm takes the writing flag itself.
         updateThreadStop.Set()
         While writing = True
             currentComPort.DiscardOutBuffer()
@@ -208,7 +212,6 @@ Partial Public Class MainActivity
             currentComPort.Close()
             writing = False
         End While
-        writing = True
 
         If Not currentComPort.IsOpen = True Then
             currentComPort.Open()

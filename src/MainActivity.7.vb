@@ -63,7 +63,7 @@ Partial Public Class MainActivity
         ChangeControllerPassword.Show()
     End Sub
 
-    Private Sub toolStripMenuAlarmEnable_Click()
+    Private Sub toolStripMenuAlarmEnable_Click() Handles ToolStripMenu_AlarmEnable.Click
         Dim response(2) As String
         Dim enableBytes(2) As Byte
         response(0) = write2Controller_Response("n" + vbCr)

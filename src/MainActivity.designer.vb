@@ -29,6 +29,7 @@ Partial Class MainActivity
         Me.ToolStripMenu_Password = New System.Windows.Forms.ToolStripMenuItem()
         Me.EnterControllerCalibrationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStrip_calOutput = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ToolStripMenu_AlarmEnable = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConnectMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripContScan = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConnectToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -280,7 +281,7 @@ Partial Class MainActivity
         '
         'EditMenu
         '
-        Me.EditMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllToolStripMenuItem, Me.CopyToolStripMenuItem, Me.ToolStripSeparator6, Me.ToolStrip_SetTimeDate, Me.ToolStrip_AdjustDisplay, Me.ModBus_ToolStripMenuItem, Me.ToolStripMenu_OutRange, Me.ToolStripMenu_Password, Me.EnterControllerCalibrationToolStripMenuItem, Me.ToolStrip_calOutput})
+        Me.EditMenu.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectAllToolStripMenuItem, Me.CopyToolStripMenuItem, Me.ToolStripSeparator6, Me.ToolStrip_SetTimeDate, Me.ToolStrip_AdjustDisplay, Me.ModBus_ToolStripMenuItem, Me.ToolStripMenu_OutRange, Me.ToolStripMenu_Password, Me.EnterControllerCalibrationToolStripMenuItem, Me.ToolStrip_calOutput, Me.ToolStripMenu_AlarmEnable})
         Me.EditMenu.Name = "EditMenu"
         Me.EditMenu.Size = New System.Drawing.Size(39, 20)
         Me.EditMenu.Text = "&Edit"
@@ -350,6 +351,13 @@ Partial Class MainActivity
         Me.ToolStrip_calOutput.Name = "ToolStrip_calOutput"
         Me.ToolStrip_calOutput.Size = New System.Drawing.Size(193, 22)
         Me.ToolStrip_calOutput.Text = "Calibrate Output"
+        '
+        'ToolStripMenu_AlarmEnable
+        '
+        Me.ToolStripMenu_AlarmEnable.Enabled = False
+        Me.ToolStripMenu_AlarmEnable.Name = "ToolStripMenu_AlarmEnable"
+        Me.ToolStripMenu_AlarmEnable.Size = New System.Drawing.Size(193, 22)
+        Me.ToolStripMenu_AlarmEnable.Text = "Pump Alarm Enables"
         '
         'ConnectMenu
         '

@@ -64,6 +64,7 @@ Partial Public Class MainActivity
     Friend WithEvents ModBus_ToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ToolStripMenu_Password As ToolStripMenuItem
     Friend WithEvents ToolStripMenu_OutRange As ToolStripMenuItem
+    Friend WithEvents ToolStripMenu_AlarmEnable As ToolStripMenuItem
     Friend WithEvents LogTab As TabPage
     Friend WithEvents Label1 As Label
     Friend WithEvents refreshLogsbtn As Button

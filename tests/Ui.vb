@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -10,12 +11,18 @@ Public Module Ui
 
     Private marshal As Control
 
+    ''' <summary>
+    ''' The plain controller stand-in's port, which the start script names.
+    ''' </summary>
+    Public ReadOnly PlainPort As String = Environment.GetEnvironmentVariable("MODEL430_PORTS")
+    Public ReadOnly E1218Port As String = Environment.GetEnvironmentVariable("MODEL430_E1218")
+    Public ReadOnly BootLoaderPort As String = Environment.GetEnvironmentVariable("MODEL430_BOOTLOADER")
+
     Private Function Marshaller() As Control
         If marshal Is Nothing Then
             Dim ready As New ManualResetEvent(False)
             Dim thread As New Thread(Sub()
                                          marshal = New Control()
-                                         marshal.CreateControl()
                                          Dim handle = marshal.Handle
                                          ready.Set()
                                          Application.Run()
@@ -41,7 +48,7 @@ Public Module Ui
 
     ''' <summary>
     ''' Starts the action on the forms' thread without waiting, for an action that shows a
-    ''' MessageBox that the test then answers.
+    ''' MessageBox or a file dialog that the test then answers.
     ''' </summary>
     Public Sub Post(ByVal action As Action)
         Marshaller().BeginInvoke(action)
@@ -64,37 +71,35 @@ Public Module Ui
                     box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Text = caption AndAlso f.GetType().Name = "MessageBoxForm")
                     Return box IsNot Nothing
                 End Function)
-        Dim message As String = Read(Function() CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
-        Run(Sub() FindButton(box, button).PerformClick())
+        Dim message As String = Read(Function() CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+        Run(Sub() FindControl(Of Button)(box, Function(c) c.Text.Replace("&", "") = button).PerformClick())
         Return message
     End Function
 
-    Private Function FindButton(ByVal parent As Control, ByVal text As String) As Button
+    ''' <summary>
+    ''' Waits for an open or save file dialog, types the path into it and clicks its Open or Save
+    ''' button.
+    ''' </summary>
+    Public Sub AnswerFile(ByVal path As String)
+        Dim dialog As Form = Nothing
+        Dim isName As Func(Of ComboBox, Boolean) = Function(c) c.Name.StartsWith("fileName")
+        WaitFor(Function()
+                    dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso FindControl(f, isName) IsNot Nothing)
+                    Return dialog IsNot Nothing
+                End Function)
+        Run(Sub()
+                FindControl(dialog, isName).Text = path
+                FindControl(Of Button)(dialog, Function(c) c.Text.Replace("&", "") = "Save" OrElse c.Text.Replace("&", "") = "Open").PerformClick()
+            End Sub)
+    End Sub
+
+    Private Function FindControl(Of T As Control)(ByVal parent As Control, ByVal match As Func(Of T, Boolean)) As T
         For Each child As Control In parent.Controls
-            If TypeOf child Is Button AndAlso child.Text.Replace("&", "") = text Then Return child
-            Dim inner = FindButton(child, text)
+            If TypeOf child Is T AndAlso match(CType(child, T)) Then Return CType(child, T)
+            Dim inner = FindControl(child, match)
             If inner IsNot Nothing Then Return inner
         Next
         Return Nothing
-    End Function
-
-    ''' <summary>
-    ''' The plain controller stand-in's port, which the start script names.
-    ''' </summary>
-    Public ReadOnly PlainPort As String = Environment.GetEnvironmentVariable("MODEL430_PORTS")
-
-    ''' <summary>
-    ''' The main window, connected with Connect to the controller at the ports given (the plain
-    ''' stand-in by default), after a Disconnect where it was connected.
-    ''' </summary>
-    Public Function Connected(Optional ByVal ports As String = Nothing) As MainActivity
-        Dim window = Main()
-        If Read(Function() window.ConnectToolStripMenuItem.Text) = "Disconnect" Then
-            Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
-        End If
-        Environment.SetEnvironmentVariable("MODEL430_PORTS", If(ports, PlainPort))
-        Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
-        Return window
     End Function
 
     ''' <summary>
@@ -107,4 +112,44 @@ Public Module Ui
                         Return window
                     End Function)
     End Function
+
+    ''' <summary>
+    ''' The main window, connected with Connect to the controller at the ports given (the plain
+    ''' stand-in by default), after a Disconnect where it was connected. Fresh puts the stand-in's
+    ''' data file back first.
+    ''' </summary>
+    Public Function Connected(Optional ByVal ports As String = Nothing, Optional ByVal fresh As Boolean = False) As MainActivity
+        Dim window = Main()
+        If Read(Function() window.ConnectToolStripMenuItem.Text) = "Disconnect" Then
+            Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
+        End If
+        Environment.SetEnvironmentVariable("MODEL430_PORTS", If(ports, PlainPort))
+        Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
+        If fresh Then
+            Run(Sub() GetData.writeComm("$0a"))
+            Return Connected(ports)
+        End If
+        Return window
+    End Function
+
+    Public Sub ShowTab(ByVal window As MainActivity, ByVal tab As TabPage)
+        Run(Sub() window.mainTabControl.SelectedTab = tab)
+    End Sub
+
+    ''' <summary>
+    ''' A click on a control that has no PerformClick, such as a label.
+    ''' </summary>
+    Public Sub ClickOn(ByVal target As Control)
+        Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, {EventArgs.Empty}))
+    End Sub
+
+    ''' <summary>
+    ''' Ends the polling of a main window that has closed; the program's own exit ends it with the
+    ''' process.
+    ''' </summary>
+    Public Sub StopPolling(ByVal window As MainActivity)
+        Dim stopEvent = CType(GetType(MainActivity).GetField("updateThreadStop", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window), ManualResetEvent)
+        If stopEvent IsNot Nothing Then stopEvent.Set()
+        If window.updateThread IsNot Nothing Then window.updateThread.Join(5000)
+    End Sub
 End Module
