@@ -169,9 +169,10 @@ Partial Public Class MainActivity
     'Send a setting/command without expecting a response
     Public Sub write2Controller_noResponse(sendStr As String)
 
-        ' Signals the background update thread to stop before the port is reused. The loop below
-        ' runs at most once, because it clears the writing flag.
+        ' Signals the background update thread to stop, and waits for it, before the port is
+        ' reused. The loop below runs at most once, because it clears the writing flag.
         updateThreadStop.Set()
+        updateThread.Join()
         While writing = True
             currentComPort.DiscardOutBuffer()
             currentComPort.DiscardInBuffer()
@@ -206,6 +207,7 @@ Partial Public Class MainActivity
         ' Same sequence as write2Controller_noResponse, but keeps and returns the controller's
         ' reply to the command. writeComm takes the writing flag itself.
         updateThreadStop.Set()
+        updateThread.Join()
         While writing = True
             currentComPort.DiscardOutBuffer()
             currentComPort.DiscardInBuffer()

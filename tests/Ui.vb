@@ -114,16 +114,22 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' The main window, connected with Connect to the controller at the ports given (the plain
-    ''' stand-in by default), after a Disconnect where it was connected. Fresh puts the stand-in's
-    ''' data file back first.
+    ''' The main window on its Interface tab, connected with Connect to the controller at the ports
+    ''' given (the plain stand-in by default), after a Disconnect where it was connected. Fresh
+    ''' puts the stand-in's data file back first.
     ''' </summary>
     Public Function Connected(Optional ByVal ports As String = Nothing, Optional ByVal fresh As Boolean = False) As MainActivity
         Dim window = Main()
+        ShowTab(window, window.InterfaceTab)
         If Read(Function() window.ConnectToolStripMenuItem.Text) = "Disconnect" Then
             Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
+            ' A person takes longer than the polling takes to stop.
+            window.updateThread.Join(3000)
         End If
         Environment.SetEnvironmentVariable("MODEL430_PORTS", If(ports, PlainPort))
+        ' The program keeps a special firmware code until a controller names another, as at a
+        ' new start, so each test begins without one.
+        MainActivity.specialController = ""
         Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
         If fresh Then
             Run(Sub() GetData.writeComm("$0a"))

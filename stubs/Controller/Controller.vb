@@ -84,6 +84,13 @@ Module Controller
         Return state(name).Replace(",", "")
     End Function
 
+    ''' <summary>
+    ''' A level written in tenths, as the controller replies with it: 25 gives "02.5".
+    ''' </summary>
+    Private Function Units(ByVal tenths As String) As String
+        Return (Val(tenths) / 10).ToString("00.0", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Private Function Sum(ByVal text As String) As Integer
         Dim total As Integer = 0
         For Each c As Char In text
@@ -191,8 +198,8 @@ Module Controller
             Case "$g"
                 Reply(state("input_zero") & state("input_span"))
             Case "$n"
-                state("input_zero") = body.Substring(0, 4)
-                state("input_span") = body.Substring(4, 4)
+                state("input_zero") = Units(body.Substring(0, 4))
+                state("input_span") = Units(body.Substring(4, 4))
                 Reply("$n2")
             Case "$h"
                 If body = "" Then
@@ -200,10 +207,10 @@ Module Controller
                 Else
                     ' 24 digits hold Alarm 2 first, then stop, lead, lag 1, lag 2 and alarm.
                     If body.Length >= 24 Then
-                        state("alarm2") = body.Substring(0, 4)
+                        state("alarm2") = Units(body.Substring(0, 4))
                         body = body.Substring(4)
                     End If
-                    state("set_points") = String.Join(",", {body.Substring(0, 4), body.Substring(4, 4), body.Substring(8, 4), body.Substring(12, 4), body.Substring(16, 4)})
+                    state("set_points") = String.Join(",", {Units(body.Substring(0, 4)), Units(body.Substring(4, 4)), Units(body.Substring(8, 4)), Units(body.Substring(12, 4)), Units(body.Substring(16, 4))})
                     Reply(If(e1218, "$h6", "$h5"))
                 End If
             Case "$i"
