@@ -1,13 +1,16 @@
 /* Stand-in for a serial port's modem lines on a pseudo-terminal. Preloaded into the program when
  * it runs against the controller stand-in: Mono's SerialPort asks for the modem lines when it
  * opens a port, and a pseudo-terminal has none. This answers TIOCMGET, TIOCMSET, TIOCMBIS and
- * TIOCMBIC for a pseudo-terminal from lines kept here, and leaves every other call alone. */
+ * TIOCMBIC for a pseudo-terminal from lines kept here. A USB serial port hands what is written
+ * straight to the device, so a flush of a pseudo-terminal's output, which still holds what the
+ * stand-in has not read, is left undone. Every other call is left alone. */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <stdarg.h>
 #include <sys/ioctl.h>
 #include <sys/stat.h>
 #include <sys/sysmacros.h>
+#include <termios.h>
 
 static int lines = TIOCM_DTR | TIOCM_RTS | TIOCM_CTS | TIOCM_DSR | TIOCM_CD;
 
@@ -35,4 +38,12 @@ int ioctl(int fd, unsigned long request, ...)
     }
     if (!real_ioctl) real_ioctl = (int (*)(int, unsigned long, ...))dlsym(RTLD_NEXT, "ioctl");
     return real_ioctl(fd, request, arg);
+}
+
+int tcflush(int fd, int queue)
+{
+    static int (*real_tcflush)(int, int);
+    if (queue == TCOFLUSH && is_pty(fd)) return 0;
+    if (!real_tcflush) real_tcflush = (int (*)(int, int))dlsym(RTLD_NEXT, "tcflush");
+    return real_tcflush(fd, queue);
 }

@@ -72,7 +72,9 @@ Public Module Ui
                     Return box IsNot Nothing
                 End Function)
         Dim message As String = Read(Function() CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
-        Run(Sub() FindControl(Of Button)(box, Function(c) c.Text.Replace("&", "") = button).PerformClick())
+        Post(Sub() FindControl(Of Button)(box, Function(c) c.Text.Replace("&", "") = button).PerformClick())
+        ' Once the box has closed, the code that showed it runs on before any later step.
+        WaitFor(Function() Not Application.OpenForms.Cast(Of Form)().Contains(box))
         Return message
     End Function
 
@@ -82,15 +84,13 @@ Public Module Ui
     ''' </summary>
     Public Sub AnswerFile(ByVal path As String)
         Dim dialog As Form = Nothing
-        Dim isName As Func(Of ComboBox, Boolean) = Function(c) c.Name.StartsWith("fileName")
+        Dim isName As Func(Of ComboBox, Boolean) = Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown
         WaitFor(Function()
-                    dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso FindControl(f, isName) IsNot Nothing)
+                    dialog = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "DialogForm")
                     Return dialog IsNot Nothing
                 End Function)
-        Run(Sub()
-                FindControl(dialog, isName).Text = path
-                FindControl(Of Button)(dialog, Function(c) c.Text.Replace("&", "") = "Save" OrElse c.Text.Replace("&", "") = "Open").PerformClick()
-            End Sub)
+        Run(Sub() FindControl(dialog, isName).Text = path)
+        Post(Sub() FindControl(Of Button)(dialog, Function(c) c.Text.Replace("&", "") = "Save" OrElse c.Text.Replace("&", "") = "Open").PerformClick())
     End Sub
 
     Private Function FindControl(Of T As Control)(ByVal parent As Control, ByVal match As Func(Of T, Boolean)) As T
@@ -132,7 +132,13 @@ Public Module Ui
         MainActivity.specialController = ""
         Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
         If fresh Then
-            Run(Sub() GetData.writeComm("$0a"))
+            Run(Sub()
+                    GetData.writeComm("$0a")
+                    ' A password prompt that the reset made needless is cancelled.
+                    For Each prompt In Application.OpenForms.OfType(Of ControllerPassword)().ToList()
+                        prompt.Cancel_Button.PerformClick()
+                    Next
+                End Sub)
             Return Connected(ports)
         End If
         Return window
@@ -150,10 +156,11 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Ends the polling of a main window that has closed; the program's own exit ends it with the
-    ''' process.
+    ''' Ends the polling and the refresh timer of a main window that is to close; the program's own
+    ''' exit ends them with the process.
     ''' </summary>
     Public Sub StopPolling(ByVal window As MainActivity)
+        Run(Sub() window.refreshTimer.Stop())
         Dim stopEvent = CType(GetType(MainActivity).GetField("updateThreadStop", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window), ManualResetEvent)
         If stopEvent IsNot Nothing Then stopEvent.Set()
         If window.updateThread IsNot Nothing Then window.updateThread.Join(5000)
