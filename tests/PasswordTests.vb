@@ -2,12 +2,11 @@
 ''' The controller password prompt at Connect, and Edit > Change Password that sets it.
 ''' </summary>
 Public Class PasswordTests
-    Private Shared Function EditItemsEnabled(ByVal window As MainActivity) As Boolean
-        Return Ui.Read(Function() {window.ToolStrip_SetTimeDate, window.ToolStrip_AdjustDisplay, window.ModBus_ToolStripMenuItem, window.ToolStripMenu_OutRange, window.ToolStripMenu_Password, window.EnterControllerCalibrationToolStripMenuItem, window.ToolStrip_calOutput, window.ToolStripMenu_AlarmEnable}.All(Function(item) item.Enabled))
-    End Function
-
-    Private Shared Function EditItemsDisabled(ByVal window As MainActivity) As Boolean
-        Return Ui.Read(Function() {window.ToolStrip_SetTimeDate, window.ToolStrip_AdjustDisplay, window.ModBus_ToolStripMenuItem, window.ToolStripMenu_OutRange, window.ToolStripMenu_Password, window.EnterControllerCalibrationToolStripMenuItem, window.ToolStrip_calOutput, window.ToolStripMenu_AlarmEnable}.All(Function(item) Not item.Enabled))
+    ''' <summary>
+    ''' Whether the Edit menu's password-gated items are all in the state given.
+    ''' </summary>
+    Private Shared Function EditItemsAre(ByVal enabled As Boolean, ByVal window As MainActivity) As Boolean
+        Return Ui.Read(Function() {window.ToolStrip_SetTimeDate, window.ToolStrip_AdjustDisplay, window.ModBus_ToolStripMenuItem, window.ToolStripMenu_OutRange, window.ToolStripMenu_Password, window.EnterControllerCalibrationToolStripMenuItem, window.ToolStrip_calOutput, window.ToolStripMenu_AlarmEnable}.All(Function(item) item.Enabled = enabled))
     End Function
 
     ''' <summary>
@@ -32,7 +31,7 @@ Public Class PasswordTests
     Public Sub NoPasswordOpensNoPromptAndEnablesTheEditMenu()
         Dim window = Ui.Connected(fresh:=True)
         Assert.False(Ui.Read(Function() Application.OpenForms.OfType(Of ControllerPassword)().Any()))
-        Assert.True(EditItemsEnabled(window))
+        Assert.True(EditItemsAre(True, window))
     End Sub
 
     <Fact>
@@ -45,9 +44,9 @@ Public Class PasswordTests
                    prompt.OK_Button.PerformClick()
                End Sub)
         Assert.True(Ui.Read(Function() prompt.pass_Invalid.Visible And prompt.Visible))
-        Assert.True(EditItemsDisabled(window))
+        Assert.True(EditItemsAre(False, window))
         Ui.Run(Sub() prompt.Cancel_Button.PerformClick())
-        Assert.True(EditItemsDisabled(window))
+        Assert.True(EditItemsAre(False, window))
     End Sub
 
     <Fact>
@@ -59,12 +58,12 @@ Public Class PasswordTests
                    prompt.OK_Button.PerformClick()
                End Sub)
         Assert.True(Ui.Read(Function() prompt.IsDisposed))
-        Assert.True(EditItemsEnabled(window))
+        Assert.True(EditItemsAre(True, window))
         Ui.ShowTab(window, window.LogTab)
-        Assert.True(EditItemsDisabled(window))
+        Assert.True(EditItemsAre(False, window))
         Ui.ShowTab(window, window.RelayTab)
-        Assert.True(EditItemsDisabled(window))
+        Assert.True(EditItemsAre(False, window))
         Ui.ShowTab(window, window.InterfaceTab)
-        Assert.True(EditItemsEnabled(window))
+        Assert.True(EditItemsAre(True, window))
     End Sub
 End Class
