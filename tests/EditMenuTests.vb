@@ -2,14 +2,10 @@
 ''' The Edit menu's controller dialogs, and the boxes that open them.
 ''' </summary>
 Public Class EditMenuTests
-    Private Shared Function Dialogs() As Global.Model_430.My.MyProject.MyForms
-        Return Ui.Read(Function() Global.Model_430.My.MyProject.Forms)
-    End Function
-
     Private Shared Function OpenTimeDate(ByVal window As MainActivity) As SetTimeDate
         Ui.WaitFor(Function() window.boxContTime.Text <> "")
         Ui.Run(Sub() window.ToolStrip_SetTimeDate.PerformClick())
-        Return Ui.Read(Function() Dialogs().SetTimeDate)
+        Return Ui.Read(Function() Ui.Forms().SetTimeDate)
     End Function
 
     <Fact>
@@ -35,7 +31,7 @@ Public Class EditMenuTests
         Dim window = Ui.Connected(fresh:=True)
         Ui.WaitFor(Function() window.boxContTime.Text <> "")
         Ui.ClickOn(window.boxContDate)
-        Dim dialog = Ui.Read(Function() Dialogs().SetTimeDate)
+        Dim dialog = Ui.Read(Function() Ui.Forms().SetTimeDate)
         Ui.Run(Sub()
                    dialog.setHours.Text = "25"
                    dialog.sendButton_time.PerformClick()
@@ -49,7 +45,7 @@ Public Class EditMenuTests
     Public Sub AdjustDisplaySendsContrastAndBacklight()
         Dim window = Ui.Connected(fresh:=True)
         Ui.ClickOn(window.lvlTextBox)
-        Dim dialog = Ui.Read(Function() Dialogs().lcdAdjust)
+        Dim dialog = Ui.Read(Function() Ui.Forms().lcdAdjust)
         Assert.Equal("28 20", Ui.Read(Function() dialog.lcdCont_TextBox.Text & " " & dialog.lcdBL_TextBox.Text))
         Ui.Run(Sub()
                    dialog.lcdCont_TextBox.Text = "30"
@@ -57,7 +53,7 @@ Public Class EditMenuTests
                    dialog.sendButton_lcd.PerformClick()
                End Sub)
         Ui.Run(Sub() window.ToolStrip_AdjustDisplay.PerformClick())
-        dialog = Ui.Read(Function() Dialogs().lcdAdjust)
+        dialog = Ui.Read(Function() Ui.Forms().lcdAdjust)
         Assert.Equal("30 25", Ui.Read(Function() dialog.lcdCont_TextBox.Text & " " & dialog.lcdBL_TextBox.Text))
         Ui.Run(Sub() dialog.cancelButton_lcd.PerformClick())
     End Sub
@@ -66,7 +62,7 @@ Public Class EditMenuTests
     Public Sub ModBusSettingsAreSent()
         Dim window = Ui.Connected(fresh:=True)
         Ui.Run(Sub() window.ModBus_ToolStripMenuItem.PerformClick())
-        Dim dialog = Ui.Read(Function() Dialogs().ModBus_Settings)
+        Dim dialog = Ui.Read(Function() Ui.Forms().ModBus_Settings)
         Assert.True(Ui.Read(Function() dialog.mbAddress_Text.Text = "1" And dialog.baud38400.Checked))
         Ui.Run(Sub()
                    dialog.mbAddress_Text.Text = "7"
@@ -74,7 +70,7 @@ Public Class EditMenuTests
                    dialog.sendBtn_mbConfig.PerformClick()
                End Sub)
         Ui.Run(Sub() window.ModBus_ToolStripMenuItem.PerformClick())
-        dialog = Ui.Read(Function() Dialogs().ModBus_Settings)
+        dialog = Ui.Read(Function() Ui.Forms().ModBus_Settings)
         Assert.True(Ui.Read(Function() dialog.mbAddress_Text.Text = "7" And dialog.baud115200.Checked))
         Ui.Run(Sub() dialog.cancelBtn_mbConfig.PerformClick())
     End Sub
@@ -83,7 +79,7 @@ Public Class EditMenuTests
     Public Sub OutputRangeIsSent()
         Dim window = Ui.Connected(fresh:=True)
         Ui.Run(Sub() window.ToolStripMenu_OutRange.PerformClick())
-        Dim dialog = Ui.Read(Function() Dialogs().OutputRange)
+        Dim dialog = Ui.Read(Function() Ui.Forms().OutputRange)
         Assert.Equal("04 20 FT", Ui.Read(Function() dialog.lowOutRange.Text & " " & dialog.highOutRange.Text & " " & dialog.unitLowOutRange.Text))
         Ui.Run(Sub()
                    dialog.lowOutRange.Text = "5.5"
@@ -91,7 +87,7 @@ Public Class EditMenuTests
                    dialog.outRngSnd.PerformClick()
                End Sub)
         Ui.Run(Sub() window.ToolStripMenu_OutRange.PerformClick())
-        dialog = Ui.Read(Function() Dialogs().OutputRange)
+        dialog = Ui.Read(Function() Ui.Forms().OutputRange)
         Assert.Equal("5.5 25.5", Ui.Read(Function() dialog.lowOutRange.Text & " " & dialog.highOutRange.Text))
         Ui.Run(Sub() dialog.outRngCancel.PerformClick())
     End Sub
@@ -101,7 +97,7 @@ Public Class EditMenuTests
         Dim window = Ui.Connected(fresh:=True)
         Dim open = Function()
                        Ui.Run(Sub() window.EnterControllerCalibrationToolStripMenuItem.PerformClick())
-                       Return Ui.Read(Function() Dialogs().CalibrateInput)
+                       Return Ui.Read(Function() Ui.Forms().CalibrateInput)
                    End Function
         Dim reopen = Function(dialog As CalibrateInput)
                          Ui.Run(Sub() dialog.cancelButton_inCal.PerformClick())
@@ -136,7 +132,7 @@ Public Class EditMenuTests
     Public Sub CalibrateOutputSendsDefaultsAndAutoCalibrates()
         Dim window = Ui.Connected(fresh:=True)
         Ui.Run(Sub() window.ToolStrip_calOutput.PerformClick())
-        Dim calibration = Ui.Read(Function() Dialogs().CalibrateOutput)
+        Dim calibration = Ui.Read(Function() Ui.Forms().CalibrateOutput)
         Assert.Equal("1410 7760", Ui.Read(Function() calibration.zeroText_outCal.Text & " " & calibration.spanText_outCal.Text))
         Ui.Run(Sub()
                    calibration.zeroText_outCal.Text = "1500"

@@ -16,7 +16,7 @@ Public Class PasswordTests
         window = Ui.Connected(fresh:=True)
         Dim main = window
         Ui.Run(Sub() main.ToolStripMenu_Password.PerformClick())
-        Dim change = Ui.Read(Function() Global.Model_430.My.MyProject.Forms.ChangeControllerPassword)
+        Dim change = Ui.Read(Function() Ui.Forms().ChangeControllerPassword)
         Ui.Run(Sub()
                    change.pwEnabledBtn.Checked = True
                    change.contPasswordBox.Text = "4321"
@@ -24,7 +24,7 @@ Public Class PasswordTests
                End Sub)
         Assert.True(Ui.Read(Function() change.IsDisposed))
         window = Ui.Connected()
-        Return Ui.Read(Function() Global.Model_430.My.MyProject.Forms.ControllerPassword)
+        Return Ui.Read(Function() Ui.Forms().ControllerPassword)
     End Function
 
     <Fact>

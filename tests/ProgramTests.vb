@@ -30,7 +30,7 @@ Public Class ProgramTests
         Dim hex As String = Path.Combine(Path.GetTempPath(), "model430.hex")
         File.WriteAllLines(hex, {":020000040000FA", ":10000000000102030405060708090A0B0C0D0E0F78", ":00000001FF"})
         Dim window = Ui.Connected(Ui.BootLoaderPort)
-        Dim loader = Ui.Read(Function() Global.Model_430.My.MyProject.Forms.BootLoader)
+        Dim loader = Ui.Read(Function() Ui.Forms().BootLoader)
         Assert.True(Ui.Read(Function() loader.Visible))
         Assert.Equal("SYSTEM-VERSION NUMBER: NO DATA", Ui.Read(Function() window.FirmwareLabelStat.Text))
 
@@ -58,7 +58,7 @@ Public Class ProgramTests
     Public Sub HelpShowsEachTopicAndAbout()
         Dim window = Ui.Main()
         Ui.Run(Sub() window.ContentsToolStripMenuItem.PerformClick())
-        Dim help = Ui.Read(Function() Global.Model_430.My.MyProject.Forms.Help)
+        Dim help = Ui.Read(Function() Ui.Forms().Help)
         Dim nodes = Ui.Read(Function() help.helpTree.Nodes.Cast(Of TreeNode)().SelectMany(Function(n) {n}.Concat(n.Nodes.Cast(Of TreeNode)())).ToList())
         Assert.True(nodes.Count > 1)
         Dim texts As New HashSet(Of String)
@@ -72,8 +72,8 @@ Public Class ProgramTests
         Ui.Run(Sub() help.Close())
 
         Ui.Run(Sub() window.AboutToolStripMenuItem.PerformClick())
-        Assert.True(Ui.Read(Function() Global.Model_430.My.MyProject.Forms.AboutWeb.Visible))
-        Ui.Run(Sub() Global.Model_430.My.MyProject.Forms.AboutWeb.Close())
+        Assert.True(Ui.Read(Function() Ui.Forms().AboutWeb.Visible))
+        Ui.Run(Sub() Ui.Forms().AboutWeb.Close())
     End Sub
 
     <Fact>

@@ -43,14 +43,14 @@ Public Class RelayTests
         Dim window = Ui.Connected(fresh:=True)
         Dim checks = Function(list As CheckedListBox) String.Join(" ", Enumerable.Range(0, 4).Select(Function(i) list.GetItemChecked(i)))
         Ui.Run(Sub() window.ToolStripMenu_AlarmEnable.PerformClick())
-        Dim dialog = Ui.Read(Function() Global.Model_430.My.MyProject.Forms.AlarmEnable)
+        Dim dialog = Ui.Read(Function() Ui.Forms().AlarmEnable)
         ' Pump 1's mask 13 sets bits 0, 2 and 3, shown by items 3, 0 and 1.
         Assert.Equal("True True False True", Ui.Read(Function() checks(dialog.Pump1Alarms)))
         Ui.Run(Sub() dialog.Pump1Alarms.SetItemChecked(0, False))
         Ui.Run(Sub() dialog.almEnSendBtn.PerformClick())
 
         Ui.Run(Sub() window.ToolStripMenu_AlarmEnable.PerformClick())
-        dialog = Ui.Read(Function() Global.Model_430.My.MyProject.Forms.AlarmEnable)
+        dialog = Ui.Read(Function() Ui.Forms().AlarmEnable)
         Assert.Equal("False True False True", Ui.Read(Function() checks(dialog.Pump1Alarms)))
         Assert.Equal("True False False True", Ui.Read(Function() checks(dialog.Pump2Alarms)))
         Ui.Run(Sub() dialog.almEnCanBtn.PerformClick())

@@ -103,11 +103,18 @@ Public Module Ui
     End Function
 
     ''' <summary>
+    ''' The program's default form instances: those of the forms' thread.
+    ''' </summary>
+    Friend Function Forms() As Global.Model_430.My.MyProject.MyForms
+        Return Read(Function() Global.Model_430.My.MyProject.Forms)
+    End Function
+
+    ''' <summary>
     ''' The main window, made and loaded as the program makes it.
     ''' </summary>
     Public Function Main() As MainActivity
         Return Read(Function()
-                        Dim window = Global.Model_430.My.MyProject.Forms.MainActivity
+                        Dim window = Forms().MainActivity
                         If Not window.Visible Then window.Show()
                         Return window
                     End Function)
