@@ -73,8 +73,10 @@ Public Module Ui
                 End Function)
         Dim message As String = Read(Function() CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
         Post(Sub() FindControl(Of Button)(box, Function(c) c.Text.Replace("&", "") = button).PerformClick())
-        ' Once the box has closed, the code that showed it runs on before any later step.
+        ' Once the box has closed, the code that showed it runs on; a later step waits for its
+        ' modal loop to end, or it could run inside that loop first.
         WaitFor(Function() Not Application.OpenForms.Cast(Of Form)().Contains(box))
+        Thread.Sleep(300)
         Return message
     End Function
 
@@ -127,6 +129,8 @@ Public Module Ui
     ''' </summary>
     Public Function Connected(Optional ByVal ports As String = Nothing, Optional ByVal fresh As Boolean = False) As MainActivity
         Dim window = Main()
+        ' A message nobody answered would leave the main window disabled.
+        Assert.Equal("", Read(Function() String.Join(" | ", Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").Select(Function(f) f.Text & ": " & CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))))))
         ShowTab(window, window.InterfaceTab)
         If Read(Function() window.ConnectToolStripMenuItem.Text) = "Disconnect" Then
             Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
