@@ -75,7 +75,6 @@ Public Class CalibrateOutput
 
         commStr = "$z1"
 
-        MainActivity.updatingInfo = False
         ' commDelay is held True only while the auto request is written and answered, then
         ' cleared.
         MainActivity.commDelay = True
@@ -87,6 +86,7 @@ Public Class CalibrateOutput
             zeroText_outCal.Text = strResponse(0).Substring(2)
         End If
         MainActivity.commDelay = False
+        MainActivity.updatingInfo = False
     End Sub
 
     Private Sub autoSpan_outCal_Click(sender As Object, e As EventArgs) Handles autoSpan_outCal.Click
@@ -95,7 +95,6 @@ Public Class CalibrateOutput
         ' Auto Span sends "$z0" while Auto Zero sends "$z1".
         commStr = "$z0"
 
-        MainActivity.updatingInfo = False
         MainActivity.commDelay = True
         strResponse(0) = writeComm(commStr)
 
@@ -103,5 +102,6 @@ Public Class CalibrateOutput
             spanText_outCal.Text = strResponse(0).Substring(2)
         End If
         MainActivity.commDelay = False
+        MainActivity.updatingInfo = False
     End Sub
 End Class

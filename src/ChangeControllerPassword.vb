@@ -26,6 +26,8 @@ Public Class ChangeControllerPassword
 
         ' Only the reply "$c5" closes the dialog; any other reply keeps it open.
         If GetData.strResponse(0) = "$c5" Then
+            ' The flag sent is kept as "$c" reads it, "000" for disabled, for the next opening.
+            ControllerPassword.controllerPassEnable = strPassword.Substring(2, 1).PadLeft(3, "0"c)
             MainActivity.updatingInfo = False
             Me.Dispose()
         Else

@@ -18,6 +18,7 @@ Public Class GetData
     ''' Set while an exchange is in progress; other calls to writeComm spin until it clears.
     ''' </summary>
     Public Shared writing As Boolean
+    Private Shared ReadOnly writeLock As New Object()
     ''' <summary>
     ''' Shared scratch for replies. Each getter overwrites index 0 with its own reply, so its
     ''' contents belong to the last exchange only.
@@ -113,9 +114,12 @@ Public Class GetData
     ''' return path.
     ''' </summary>
     Public Shared Function writeComm(ByVal str As String)
-        Do While writing
-        Loop
-        writing = True
+        ' The wait and the set are one step, so two threads cannot both take the port.
+        SyncLock writeLock
+            Do While writing
+            Loop
+            writing = True
+        End SyncLock
         Dim k As Integer = 0
         Dim response As String = ""
         If (MainActivity.currentComPort.IsOpen = False) Then
@@ -144,8 +148,11 @@ Public Class GetData
             Try
                 MainActivity.currentComPort.Write(str + vbCr)
                 If MainActivity.commDelay Then
-                    ' With commDelay set, the reply is read only after a 15 second pause.
+                    ' With commDelay set, the reply is read only after a 15 second pause. It is
+                    ' cleared before the port is free again, so no exchange waiting for the port
+                    ' gets the pause too.
                     Sleep(15000)
+                    MainActivity.commDelay = False
                 End If
             Catch ex As IO.IOException
                 response = ""
@@ -210,6 +217,7 @@ Public Class GetData
         Dim monthEnd = 9
         If (MainActivity.simulationMode) Then
             MainActivity.FirmwareLabelStat.Text = "     SYSTEM-VERSION NUMBER: N/A (Simulation Only) "
+            Return False
         Else
             strResponse(0) = writeComm("$a")
             Try
@@ -223,8 +231,7 @@ Public Class GetData
                 Trace.TraceError("Response from controller was not long enough?" + ex.Message.ToString())
             End Try
         End If
-        ' In simulation mode no command is sent, so this check runs on whatever strResponse(0)
-        ' holds from the last exchange.
+        ' Only a live reply reaches this check; simulation mode has returned above.
         If (strResponse(0).Length >= dateLen) Then
             Try
                 Dim ctrBuildDate = strResponse(0).Substring(0, monthEnd)
@@ -233,14 +240,16 @@ Public Class GetData
                 Dim ctrBuildTime = strResponse(0).Substring(monthEnd, 8)
                 If strResponse(0).Length >= 18 Then
                     MainActivity.specialController = strResponse(0).Substring(18, 5)
+                Else
+                    MainActivity.specialController = ""
                 End If
                 MainActivity.FirmwareLabelStat.Text = "SYSTEM-VERSION NUMBER (Build Date):" + ctrBuildDate + " (Build Time):" + ctrBuildTime
 
 
 
                 ' The "E1218" code enables extra options here and in the level, range, set point
-                ' and cycle limit getters. It keeps its earlier value when the reply is shorter
-                ' than 18 characters.
+                ' and cycle limit getters. A reply shorter than 18 characters names no special
+                ' firmware and clears it.
                 If MainActivity.specialController.Equals ("E1218") Then
                     MainActivity.WaterBlendingOptBox.Visible = True
                 Else
@@ -461,17 +470,11 @@ Public Class GetData
                 End Select
             End If
             If ((units = 5) And (MainActivity.specialController.Equals ("E1218"))) Then
-                ' Feet+inches: the value times ten is taken as inches. Assigning the / result to
-                ' an Integer rounds to nearest, so a large remainder means feet was rounded up and
-                ' one is taken off. Example: 19 gives 190, 190 / 12 = 15.83 rounds to 16,
-                ' remainder 10, shown as 15'10".
+                ' Feet+inches: the value times ten is taken as inches and split with integer
+                ' division. Example: 19 gives 190, 190 \ 12 = 15, remainder 10, shown as 15'10".
                 Dim tempHolder As Integer = (Val(strResponse(0).Substring(1, strLen)) * 10)
-                Dim tempFeet As Integer = tempHolder / 12
+                Dim tempFeet As Integer = tempHolder \ 12
                 Dim tempInches As Integer = tempHolder Mod 12
-
-                If tempInches >= 6 Then
-                    tempFeet -= 1
-                End If
                 sfact = (tempFeet).ToString() + "'"
                 sfact = sfact + tempInches.ToString().PadLeft(2, "0") + Chr(34)
             End If
@@ -707,20 +710,12 @@ Public Class GetData
         ' Same feet+inches conversion as in getLevel.
         If ((MainActivity.specialController.Equals ("E1218")) And (MainActivity.unitsBox.SelectedIndex = 5)) Then
             Dim tempHolder As Integer = (Val(inRngs(0)) * 10)
-            Dim tempFeet As Integer = tempHolder / 12
+            Dim tempFeet As Integer = tempHolder \ 12
             Dim tempInches As Integer = tempHolder Mod 12
-
-            If tempInches >= 6 Then
-                tempFeet -= 1
-            End If
             MainActivity.aInZeroBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
             tempHolder = (Val(inRngs(1)) * 10)
-            tempFeet = tempHolder / 12
+            tempFeet = tempHolder \ 12
             tempInches = tempHolder Mod 12
-
-            If tempInches >= 6 Then
-                tempFeet -= 1
-            End If
             MainActivity.aInRangeBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
 
         Else
@@ -780,52 +775,28 @@ Public Class GetData
             End If
             If ((MainActivity.specialController.Equals ("E1218")) And (MainActivity.unitsBox.SelectedIndex = 5)) Then
                 Dim tempHolder As Integer = (Val(sp(0)) * 10)
-                Dim tempFeet As Integer = tempHolder / 12
+                Dim tempFeet As Integer = tempHolder \ 12
                 Dim tempInches As Integer = tempHolder Mod 12
-
-                If tempInches >= 6 Then
-                    tempFeet -= 1
-                End If
                 MainActivity.Alarm2TextBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
                 tempHolder = (Val(sp(1)) * 10)
-                tempFeet = tempHolder / 12
+                tempFeet = tempHolder \ 12
                 tempInches = tempHolder Mod 12
-
-                If tempInches >= 6 Then
-                    tempFeet -= 1
-                End If
                 MainActivity.stopTextBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
                 tempHolder = (Val(sp(2)) * 10)
-                tempFeet = tempHolder / 12
+                tempFeet = tempHolder \ 12
                 tempInches = tempHolder Mod 12
-
-                If tempInches >= 6 Then
-                    tempFeet -= 1
-                End If
                 MainActivity.leadTextBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
                 tempHolder = (Val(sp(3)) * 10)
-                tempFeet = tempHolder / 12
+                tempFeet = tempHolder \ 12
                 tempInches = tempHolder Mod 12
-
-                If tempInches >= 6 Then
-                    tempFeet -= 1
-                End If
                 MainActivity.lag1TextBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
                 tempHolder = (Val(sp(4)) * 10)
-                tempFeet = tempHolder / 12
+                tempFeet = tempHolder \ 12
                 tempInches = tempHolder Mod 12
-
-                If tempInches >= 6 Then
-                    tempFeet -= 1
-                End If
                 MainActivity.lag2TextBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
                 tempHolder = (Val(sp(5)) * 10)
-                tempFeet = tempHolder / 12
+                tempFeet = tempHolder \ 12
                 tempInches = tempHolder Mod 12
-
-                If tempInches >= 6 Then
-                    tempFeet -= 1
-                End If
                 MainActivity.alarmTextBox.Text = (tempFeet).ToString() + "'" + tempInches.ToString().PadLeft(2, "0") + Chr(34)
 
 

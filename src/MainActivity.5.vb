@@ -236,11 +236,17 @@ Partial Public Class MainActivity
                     ' String.EndsWith is not affected by Option Compare Text, so this check is
                     ' case-sensitive.
                     If Not (fileName.EndsWith(".csv")) Then : fileName &= ".csv" : End If
+                    ' The chosen path stands in for the default name only while it is written, so
+                    ' Save goes on writing to the default folder.
+                    Dim defaultFile As String = logFile
                     logFile = fileName
                     saveLogFile(False)
+                    logFile = defaultFile
                 Case InterfaceTab.Text
+                    Dim defaultFile As String = setFile
                     setFile = fileName
                     SaveControllerSettings(False)
+                    setFile = defaultFile
                 Case Else
 
             End Select
@@ -450,9 +456,10 @@ Partial Public Class MainActivity
             sndInRngBtn.BackColor = Color.Red
         End If
     End Sub
-    Private Sub SetPointChanged() Handles alarmTextBox.TextChanged, lag2TextBox.TextChanged, lag1TextBox.TextChanged, leadTextBox.TextChanged, stopTextBox.TextChanged
+    Private Sub SetPointChanged() Handles alarmTextBox.TextChanged, lag2TextBox.TextChanged, lag1TextBox.TextChanged, leadTextBox.TextChanged, stopTextBox.TextChanged, Alarm2TextBox.TextChanged
         If initialLoadComplete Then
             sendSetPointsBtn.Enabled = True
+            Alarm2TextBox.ForeColor = Color.Red
             alarmTextBox.ForeColor = Color.Red
             leadTextBox.ForeColor = Color.Red
             lag1TextBox.ForeColor = Color.Red
@@ -497,13 +504,13 @@ Partial Public Class MainActivity
         pumpOffDelayConfig = pumpOffDelayTime.Text.Replace(".", "")
 
         Trace.TraceInformation(e.ToString)
-        ' The prompt appears only for a real click. Callers that pass EventArgs.Empty skip it and
-        ' send the current boxes as they are.
-        If (numPumps >= 3) And (modeConfig = 2) And Not (e.Equals(EventArgs.Empty)) Then
+        ' The prompt appears only for a real click. The settings loader passes False as the
+        ' sender, skips it and sends the current boxes as they are.
+        If (numPumps >= 3) And (modeConfig = 2) And Not (sender.Equals(False)) Then
             'Ask if we want to turn on floats cause three pumps won't work with them.
             If (MessageBox.Show("With more than 3 pumps you can either use Floats OR the Pump 3 alarm inputs. Would you like to enable 'Floats' mode?", "Do you want to enable Floats?", MessageBoxButtons.YesNo, MessageBoxIcon.Question).Equals(DialogResult.Yes)) Then
                 'Set Mode to floats
-                numPumpsBox.SelectedIndex = 2
+                numPumpsBox.SelectedIndex = 1
                 numOfPumps = 2
                 numPumps = 2
                 modeConfig = 2
@@ -512,6 +519,7 @@ Partial Public Class MainActivity
                 ModeBox.SelectedIndex = 1
                 numOfPumps = 3
                 numPumps = 3
+                modeConfig = 1
             End If
         End If
         ' determine lead pump
@@ -591,6 +599,11 @@ Partial Public Class MainActivity
         ' Val returns a Double, which is rounded when stored in the Integer.
         nearZero = (Val(aInZeroBox.Text) * 10)
         nearRange = (Val(aInRangeBox.Text) * 10)
+        ' On an E1218 in FT+IN, a feet'inches" entry is sent in inches, as SetPointSend sends it.
+        If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 Then
+            If aInZeroBox.Text.Contains("'") And aInZeroBox.Text.Contains("""") Then nearZero = FeetAndInches(aInZeroBox.Text)
+            If aInRangeBox.Text.Contains("'") And aInRangeBox.Text.Contains("""") Then nearRange = FeetAndInches(aInRangeBox.Text)
+        End If
 
         tempString = "$n" & nearZero.ToString.PadLeft(4, "0") & nearRange.ToString.PadLeft(4, "0")
         updatingInfo = True
@@ -607,5 +620,13 @@ Partial Public Class MainActivity
         aInZeroBox.ForeColor = Color.Black
     End Sub
 
+    ''' <summary>
+    ''' A feet'inches" entry in inches, split at the apostrophe and the double quote as
+    ''' SetPointSend splits it: 5'3" gives 63.
+    ''' </summary>
+    Private Function FeetAndInches(ByVal entry As String) As Integer
+        Dim inches As Integer = entry.IndexOf("'")
+        Return Val(entry.Substring(0, inches)) * 12 + Val(entry.Substring(inches + 1, entry.IndexOf("""") - (inches + 1)))
+    End Function
 
 End Class

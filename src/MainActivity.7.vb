@@ -10,7 +10,9 @@ Partial Public Class MainActivity
         Dim lineArray(8) As String
         Dim line As String
         Dim index As Integer = 0
-        For Each line In IO.File.ReadAllLines(file)
+        ' The first line is the header that saveLogFile writes; the entries fill alarmLogs from
+        ' row 0, as getLogs fills it.
+        For Each line In IO.File.ReadAllLines(file).Skip(1)
             ' Each line must split into at least eight fields or the copy below throws; alarmLogs
             ' must already have a row for every line read.
             lineArray = line.Split(separator)
@@ -28,10 +30,10 @@ Partial Public Class MainActivity
             alarmLogs(index, 7) = lineArray(7)
             index += 1
         Next
-        ' Row 0 is neither counted nor shown; entries are rows 1 to index - 1.
-        logTextBox.Text = "There are " + (index - 1).ToString() + " log entries." + System.Environment.NewLine
+        totalLogs = index
+        logTextBox.Text = "There are " + index.ToString() + " log entries." + System.Environment.NewLine
         logTextBox.Text += System.Environment.NewLine
-        For i = 1 To (index - 1)
+        For i = 0 To (index - 1)
             logTextBox.Text += alarmLogs(i, 0) + ": " + alarmLogs(i, 1)
             logTextBox.Text += System.Environment.NewLine
             ' The month field is 1 to 12 and picks monthStr(0) to monthStr(11); a non-numeric
@@ -53,12 +55,19 @@ Partial Public Class MainActivity
     End Sub
 
     Private Sub copy_Click() Handles CopyToolStripMenuItem.Click
+        ' SetText refuses empty text, so nothing is copied without a selection.
+        If logTextBox.SelectionLength = 0 Then Return
         System.Windows.Forms.Clipboard.SetText(logTextBox.SelectedText)
     End Sub
 
     Private Sub menuPassword_Click() Handles ToolStripMenu_Password.Click
         'restore the window to the old password
         ChangeControllerPassword.contPasswordBox.Text = ControllerPassword.controllerPassword
+        If ControllerPassword.controllerPassEnable = "000" Then
+            ChangeControllerPassword.pwDisabledBtn.Checked = True
+        Else
+            ChangeControllerPassword.pwEnabledBtn.Checked = True
+        End If
         updatingInfo = True
         ChangeControllerPassword.Show()
     End Sub

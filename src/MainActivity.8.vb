@@ -91,14 +91,13 @@ Partial Public Class MainActivity
             OutputRange.FeetInchWarning.Text = "WARNING: to set feet and inches," + Chr(13) + "single AND double quote must" + Chr(13) + "be in the text." + " Otherwise it will" + Chr(13) + "be assumed the values are inches."
             OutputRange.FeetInchWarning.Visible = True
         Else
-            ' Otherwise the raw value is in tenths and is divided with /, so 125 shows as 12.5.
-            outRngH = (high / 10).ToString
-            outRngL = (low / 10).ToString
+            ' Otherwise the raw value is in tenths and is shown with its one decimal, so 125 shows
+            ' as 12.5 and 40 as 4.0, which Send reads back as the same tenths.
+            outRngH = (high / 10).ToString("0.0")
+            outRngL = (low / 10).ToString("0.0")
 
-            ' Leading zeros are trimmed, then padded back to at least two characters, so 5 shows
-            ' as "05" and 0 shows as "00".
-            OutputRange.highOutRange.Text = outRngH.TrimStart("0").PadLeft(2, "0")
-            OutputRange.lowOutRange.Text = outRngL.TrimStart("0").PadLeft(2, "0")
+            OutputRange.highOutRange.Text = outRngH
+            OutputRange.lowOutRange.Text = outRngL
             OutputRange.FeetInchWarning.Visible = False
             OutputRange.Height = 158
             OutputRange.TableLayoutPanel1.BringToFront()
@@ -351,6 +350,10 @@ Partial Public Class MainActivity
             If MessageBox.Show("Are you sure you wish to disconnect from the controller and exit?", "Exit", MessageBoxButtons.YesNo, MessageBoxIcon.Error) = System.Windows.Forms.DialogResult.Yes Then
                 currentComPort.Close()
                 ConnectedFlag = False
+            Else
+                ' No keeps the program open and the connection as it is.
+                e.Cancel = True
+                Return
             End If
         End If
         ' Each open secondary form is disposed here, so none outlives the main window.

@@ -4,6 +4,8 @@
 Public Class ConnectTests
     <Fact>
     Public Sub ConnectFillsAndPollsTheInterfaceTabAndDisconnectClearsIt()
+        ' A plain controller after an E1218 is read without the E1218's special firmware.
+        Ui.Connected(Ui.E1218Port)
         Dim window = Ui.Connected(fresh:=True)
         Assert.Equal("SYSTEM-VERSION NUMBER (Build Date):05-Mar-24 (Build Time):10:22:33", Ui.Read(Function() window.FirmwareLabelStat.Text))
         Assert.Equal("2.0 4.0 6.0 8.0 10.0", Ui.Read(Function() String.Join(" ", window.stopTextBox.Text, window.leadTextBox.Text, window.lag1TextBox.Text, window.lag2TextBox.Text, window.alarmTextBox.Text)))

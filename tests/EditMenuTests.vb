@@ -80,15 +80,15 @@ Public Class EditMenuTests
         Dim window = Ui.Connected(fresh:=True)
         Ui.Run(Sub() window.ToolStripMenu_OutRange.PerformClick())
         Dim dialog = Ui.Read(Function() Ui.Forms().OutputRange)
-        Assert.Equal("04 20 FT", Ui.Read(Function() dialog.lowOutRange.Text & " " & dialog.highOutRange.Text & " " & dialog.unitLowOutRange.Text))
+        Assert.Equal("4.0 20.0 FT", Ui.Read(Function() dialog.lowOutRange.Text & " " & dialog.highOutRange.Text & " " & dialog.unitLowOutRange.Text))
+        ' The low end is sent back unchanged.
         Ui.Run(Sub()
-                   dialog.lowOutRange.Text = "5.5"
                    dialog.highOutRange.Text = "25.5"
                    dialog.outRngSnd.PerformClick()
                End Sub)
         Ui.Run(Sub() window.ToolStripMenu_OutRange.PerformClick())
         dialog = Ui.Read(Function() Ui.Forms().OutputRange)
-        Assert.Equal("5.5 25.5", Ui.Read(Function() dialog.lowOutRange.Text & " " & dialog.highOutRange.Text))
+        Assert.Equal("4.0 25.5", Ui.Read(Function() dialog.lowOutRange.Text & " " & dialog.highOutRange.Text))
         Ui.Run(Sub() dialog.outRngCancel.PerformClick())
     End Sub
 
@@ -148,6 +148,9 @@ Public Class EditMenuTests
                End Sub)
         Assert.True(Date.Now - started > TimeSpan.FromSeconds(29))
         Assert.Equal("01400 07750", Ui.Read(Function() calibration.zeroText_outCal.Text & " " & calibration.spanText_outCal.Text))
+        ' The polling's own exchanges go on without the pause.
+        Dim time As String = Ui.Read(Function() window.boxContTime.Text)
+        Ui.WaitFor(Function() window.boxContTime.Text <> time, 5)
         Ui.Run(Sub() calibration.zroDefBtn.PerformClick())
         Assert.Equal("1410", Ui.Read(Function() calibration.zeroText_outCal.Text))
         Ui.Run(Sub() calibration.cancelButton_outCal.PerformClick())

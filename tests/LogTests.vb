@@ -23,18 +23,21 @@ Public Class LogTests
         Dim window = Ui.Connected(fresh:=True)
         Ui.ShowTab(window, window.LogTab)
         Ui.Run(Sub() window.refreshLogsbtn.PerformClick())
+        Dim savedAs As String = Path.Combine(Path.GetTempPath(), "model430-logs")
+        Dim saveAs = Sub()
+                         File.Delete(savedAs & ".csv")
+                         Ui.Post(Sub() window.SaveAsToolStripMenuItem.PerformClick())
+                         Ui.AnswerFile(savedAs)
+                         Ui.WaitFor(Function() File.Exists(savedAs & ".csv"))
+                     End Sub
+        saveAs()
+
+        ' Save after Save As still writes a new time-stamped file to the default folder.
         Dim documents As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)
         Dim before = Directory.GetFiles(documents, "calrera430Log_*.csv")
         Ui.Run(Sub() window.SaveToolStripButton.PerformClick())
         Dim saved As String = Directory.GetFiles(documents, "calrera430Log_*.csv").Except(before).Single()
         Assert.Equal("Pump 002 Alarm,Seal Fail,02,24,24,10,15,10", File.ReadAllLines(saved)(2))
-
-        Dim savedAs As String = Path.Combine(Path.GetTempPath(), "model430-logs")
-        File.Delete(savedAs & ".csv")
-        Ui.Post(Sub() window.SaveAsToolStripMenuItem.PerformClick())
-        Ui.AnswerFile(savedAs)
-        Ui.WaitFor(Function() File.Exists(savedAs & ".csv"))
-        Ui.Run(Sub() window.logFile = "calrera430Log")
 
         Ui.Run(Sub() window.NewToolStripButton.PerformClick())
         Assert.Equal("", Ui.Read(Function() window.logTextBox.Text))
@@ -42,10 +45,15 @@ Public Class LogTests
         Ui.AnswerFile(saved)
         Ui.WaitFor(Function() window.logTextBox.Text.StartsWith("There are 3 log entries."))
         Assert.Contains("Pump 002 Alarm: Seal Fail" & Environment.NewLine & "February, 24 2024   10:15:10", Ui.Read(Function() window.logTextBox.Text))
+        ' The opened log, saved again, gives the same file.
+        saveAs()
+        Assert.Equal(File.ReadAllLines(saved), File.ReadAllLines(savedAs & ".csv"))
 
-        ' Text typed after New is selected and copied whole.
+        ' Copy with nothing selected copies nothing; text typed after New is selected and copied
+        ' whole.
         Ui.Run(Sub()
                    window.NewToolStripButton.PerformClick()
+                   window.CopyToolStripMenuItem.PerformClick()
                    window.logTextBox.Text = "pump 2 seal checked"
                    window.SelectAllToolStripMenuItem.PerformClick()
                    window.CopyToolStripMenuItem.PerformClick()

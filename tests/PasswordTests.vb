@@ -23,6 +23,11 @@ Public Class PasswordTests
                    change.OK_Button.PerformClick()
                End Sub)
         Assert.True(Ui.Read(Function() change.IsDisposed))
+        ' Opened again, the dialog shows the password enabled.
+        Ui.Run(Sub() main.ToolStripMenu_Password.PerformClick())
+        Dim again = Ui.Read(Function() Ui.Forms().ChangeControllerPassword)
+        Assert.True(Ui.Read(Function() again.pwEnabledBtn.Checked And again.contPasswordBox.Text = "4321"))
+        Ui.Run(Sub() again.Cancel_Button.PerformClick())
         window = Ui.Connected()
         Return Ui.Read(Function() Ui.Forms().ControllerPassword)
     End Function

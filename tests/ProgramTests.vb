@@ -88,6 +88,10 @@ Public Class ProgramTests
     Public Sub ExitAsksBeforeLeavingAConnectedController()
         Dim window = Ui.Connected()
         Ui.StopPolling(window)
+        ' No leaves the program open and the controller connected.
+        Ui.Post(Sub() window.ExitToolStripMenuItem.PerformClick())
+        Ui.Answer("Exit", "No")
+        Assert.True(Ui.Read(Function() Not window.IsDisposed And MainActivity.currentComPort.IsOpen))
         Ui.Post(Sub() window.ExitToolStripMenuItem.PerformClick())
         Closes(window)
         Assert.False(Ui.Read(Function() MainActivity.currentComPort.IsOpen))

@@ -26,6 +26,8 @@ Public Class RulesTests
     <Fact>
     Public Sub UnitsConvertToFeetAndInchesAndBack()
         Dim window = Ui.Main()
+        ' The polling's level reads set prevUnitsIndex too.
+        Ui.StopPolling(window)
         Dim updateUnits = GetType(MainActivity).GetMethod("UpdateUnits", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim boxes = Function() {window.aInZeroBox, window.aInRangeBox, window.Alarm2TextBox, window.stopTextBox, window.leadTextBox, window.lag1TextBox, window.lag2TextBox, window.alarmTextBox}
         Ui.Run(Sub()

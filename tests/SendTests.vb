@@ -18,13 +18,13 @@ Public Class SendTests
     Public Sub E1218SetPointsInFeetComeBackIntoTheSameBoxes()
         Dim window = Ui.Connected(Ui.E1218Port, fresh:=True)
         Assert.Equal("11.0 2.0", Ui.Read(Function() window.Alarm2TextBox.Text & " " & window.stopTextBox.Text))
+        ' A change to Alarm 2 alone enables Send.
         Ui.Run(Sub()
                    window.Alarm2TextBox.Text = "12.5"
-                   window.stopTextBox.Text = "3"
                    window.sendSetPointsBtn.PerformClick()
                End Sub)
         window = Ui.Connected(Ui.E1218Port)
-        Assert.Equal("12.5 3.0 4.0 6.0 8.0 10.0", Ui.Read(Function() String.Join(" ", window.Alarm2TextBox.Text, window.stopTextBox.Text, window.leadTextBox.Text, window.lag1TextBox.Text, window.lag2TextBox.Text, window.alarmTextBox.Text)))
+        Assert.Equal("12.5 2.0 4.0 6.0 8.0 10.0", Ui.Read(Function() String.Join(" ", window.Alarm2TextBox.Text, window.stopTextBox.Text, window.leadTextBox.Text, window.lag1TextBox.Text, window.lag2TextBox.Text, window.alarmTextBox.Text)))
     End Sub
 
     <Fact>
@@ -73,8 +73,17 @@ Public Class SendTests
                End Sub)
         ' 2.0 is read as 2 inches: 0'02".
         Assert.Equal("0'02"" FT+IN", Ui.Read(Function() window.stopTextBox.Text & " " & window.lblAinZeroUnit.Text))
+        ' Feet'inches" entries are sent in inches and read back whole, 6 inches included.
+        Ui.Run(Sub()
+                   window.stopTextBox.Text = "2'06"""
+                   window.sendSetPointsBtn.PerformClick()
+                   window.aInZeroBox.Text = "0'6"""
+                   window.aInRangeBox.Text = "3'4"""
+                   window.sndInRngBtn.PerformClick()
+               End Sub)
         window = Ui.Connected(Ui.E1218Port)
         Ui.WaitFor(Function() window.unitsBox.SelectedIndex = 5)
+        Assert.Equal("2'06"" 0'06"" 3'04""", Ui.Read(Function() String.Join(" ", window.stopTextBox.Text, window.aInZeroBox.Text, window.aInRangeBox.Text)))
     End Sub
 
     <Fact>
@@ -88,6 +97,18 @@ Public Class SendTests
         window = Ui.Connected()
         Assert.Equal("1 007 010", Ui.Read(Function() window.numPumpsBox.SelectedIndex & " " & window.pumpDelayTime.Text & " " & window.pumpOffDelayTime.Text))
         Assert.False(Ui.Read(Function() window.lag2TextBox.Visible))
+        ' Three pumps with backup floats ask: Yes sends two pumps on floats, No three on 4-20mA.
+        For Each [case] In {({"Yes", "1 2"}), ({"No", "2 1"})}
+            Ui.Run(Sub()
+                       window.numPumpsBox.SelectedIndex = 2
+                       window.ModeBox.SelectedIndex = 2
+                   End Sub)
+            Ui.Post(Sub() window.btnSendMode.PerformClick())
+            Ui.Answer("Do you want to enable Floats?", [case](0))
+            Assert.Equal([case](1), Ui.Read(Function() window.numPumpsBox.SelectedIndex & " " & window.ModeBox.SelectedIndex))
+            window = Ui.Connected()
+            Assert.Equal([case](1), Ui.Read(Function() window.numPumpsBox.SelectedIndex & " " & window.ModeBox.SelectedIndex))
+        Next
     End Sub
 
     <Fact>

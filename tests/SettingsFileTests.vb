@@ -39,8 +39,11 @@ Public Class SettingsFileTests
         Ui.Post(Sub() window.SaveAsToolStripMenuItem.PerformClick())
         Ui.AnswerFile(savedAs)
         Ui.WaitFor(Function() File.Exists(savedAs))
-        Ui.Run(Sub() window.setFile = "calrera430Settings")
         Assert.Equal("1,23,45,0,0,0,0,1,0,1", File.ReadAllLines(savedAs)(10))
+        ' Save after Save As writes the settings file in the default folder.
+        File.Delete(Saved)
+        Ui.Run(Sub() window.SaveToolStripButton.PerformClick())
+        Assert.Equal(File.ReadAllLines(savedAs), File.ReadAllLines(Saved))
 
         Ui.Run(Sub() window.Pump1LimitHour.Text = "7")
         Open(window, savedAs)

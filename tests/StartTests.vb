@@ -11,8 +11,11 @@ Public Class StartTests
 
     <Fact>
     Public Sub ScanReportsNoneOneOrMultipleControllers()
-        Dim window = Ui.Connected()
+        ' With no controller found, Connect goes on in simulation mode.
+        Dim window = Ui.Connected("")
+        Assert.Equal("SYSTEM-VERSION NUMBER: N/A (Simulation Only)", Ui.Read(Function() window.FirmwareLabelStat.Text.Trim()))
         Ui.Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
+        window.updateThread.Join(3000)
         For Each [case] In {({"", "Model 430 Not Found"}), ({Ui.PlainPort & ":" & Ui.E1218Port, "Multiple Controllers Found"}), ({Ui.PlainPort, "Model 430 Connected on: " & Ui.PlainPort})}
             Environment.SetEnvironmentVariable("MODEL430_PORTS", [case](0))
             Ui.Run(Sub() window.ToolStripContScan.PerformClick())

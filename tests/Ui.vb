@@ -138,9 +138,6 @@ Public Module Ui
             window.updateThread.Join(3000)
         End If
         Environment.SetEnvironmentVariable("MODEL430_PORTS", If(ports, PlainPort))
-        ' The program keeps a special firmware code until a controller names another, as at a
-        ' new start, so each test begins without one.
-        MainActivity.specialController = ""
         Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
         If fresh Then
             Run(Sub()
