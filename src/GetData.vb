@@ -20,10 +20,17 @@ Public Class GetData
     Public Shared writing As Boolean
     Private Shared ReadOnly writeLock As New Object()
     ''' <summary>
-    ''' Shared scratch for replies. Each getter overwrites index 0 with its own reply, so its
-    ''' contents belong to the last exchange only.
+    ''' Scratch for replies, one for each thread, so that the polling thread's replies never take
+    ''' the place of a dialog's before it reads them. Each getter overwrites index 0 with its own
+    ''' reply, so its contents belong to the thread's last exchange only.
     ''' </summary>
-    Public Shared strResponse(250) As String
+    <ThreadStatic> Private Shared responses As String()
+    Public Shared ReadOnly Property strResponse As String()
+        Get
+            If responses Is Nothing Then ReDim responses(250)
+            Return responses
+        End Get
+    End Property
     Public Shared controllerDate, controllerTime, controllerLevel As String
     Public Shared alarmRelayStatus As Boolean
     Public Shared hours As String = ""

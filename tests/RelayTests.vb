@@ -32,8 +32,8 @@ Public Class RelayTests
         Ui.ShowTab(window, window.RelayTab)
         ' "A" enables contact fail and over temperature.
         Assert.Equal("False True False True", Ui.Read(Function() String.Join(" ", window.SpareEnable.Checked, window.ContactFailEnable.Checked, window.SealFailEnable.Checked, window.OverTempEnable.Checked)))
-        Ui.Run(Sub() window.SealFailEnable.Checked = True)
-        Ui.WaitFor(Function() window.SendAlarmEnables.CanSelect)
+        ' Clicked as a person would: under Mono, setting Checked raises no CheckStateChanged.
+        Ui.ClickOn(window.SealFailEnable)
         Ui.Run(Sub() window.SendAlarmEnables.PerformClick())
         window = Ui.Connected()
         Assert.Equal("False True True True", Ui.Read(Function() String.Join(" ", window.SpareEnable.Checked, window.ContactFailEnable.Checked, window.SealFailEnable.Checked, window.OverTempEnable.Checked)))
