@@ -63,12 +63,12 @@ Public Class BootLoader
             MainActivity.currentComPort.DiscardOutBuffer()
 
             Try
-                ' Only IOException is caught here. Any other exception ends the worker and reaches
-                ' bw_RunWorkerCompleted as e.Error.
                 MainActivity.currentComPort.Write(line(0) & Chr(13))  ' write the HEX record to the COM port.
-            Catch ex As System.IO.IOException
-                ' something went wrong
-                Return  ' this returns and ends the routine.
+            Catch ex As Exception
+                ' something went wrong: the port is closed, and the error ends the worker and
+                ' reaches bw_RunWorkerCompleted as e.Error.
+                MainActivity.currentComPort.Close()
+                Throw
             End Try
 
             ' update progress bar.
@@ -92,6 +92,7 @@ Public Class BootLoader
         fwTxComplete.Value = e.ProgressPercentage
         ' Text drawn through CreateGraphics is not kept, so the next repaint of the bar erases it.
         fwCal.DrawString(e.ProgressPercentage.ToString() & " %", mySize10Font, myBlackBrush, 160, 2)
+        fwCal.Dispose()
 
     End Sub
 

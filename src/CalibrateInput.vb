@@ -24,9 +24,9 @@ Public Class CalibrateInput
     Private Sub inputSend_Click() Handles sendButton_inCal.Click
         Dim zero = zeroText.Text.PadLeft(4, "0")
         Dim span = spanText.Text.PadLeft(4, "0")
-        ' PadLeft never truncates, so entries over four characters fail the length test. An empty
-        ' box pads to "0000" and is sent.
-        If zero.Length = 4 And IsNumeric(zero) And span.Length = 4 And IsNumeric(span) Then
+        ' PadLeft never truncates, so entries over four characters fail the four-digit test. An
+        ' empty box pads to "0000" and is sent.
+        If zero Like "####" And span Like "####" Then
             ' Example: zero 123 and span 4567 are sent as "$s01234567".
             writeComm("$s" + zero + span)
             MainActivity.updatingInfo = False
@@ -49,7 +49,7 @@ Public Class CalibrateInput
 
     Private Sub sendZero_inCal_Click(sender As Object, e As EventArgs) Handles sendZero_inCal.Click
         Dim zero = zeroText.Text.PadLeft(4, "0")
-        If zero.Length = 4 And IsNumeric(zero) Then
+        If zero Like "####" Then
             ' "$x0" selects zero; the span handler uses "$x1" with the same four-digit rule.
             writeComm("$x0" + zero)
             MainActivity.updatingInfo = False
@@ -60,7 +60,7 @@ Public Class CalibrateInput
 
     Private Sub sendSpan_inCal_Click(sender As Object, e As EventArgs) Handles sendSpan_inCal.Click
         Dim span = spanText.Text.PadLeft(4, "0")
-        If span.Length = 4 And IsNumeric(span) Then
+        If span Like "####" Then
             writeComm("$x1" + span)
             MainActivity.updatingInfo = False
         Else

@@ -80,9 +80,9 @@ Public Class CalibrateOutput
         MainActivity.commDelay = True
         strResponse(0) = writeComm(commStr)
 
-        If strResponse(0).Length > 0 Then
-            ' The first two characters of the reply are dropped and the rest is shown; an empty
-            ' reply leaves the box unchanged.
+        If strResponse(0).Length > 2 Then
+            ' The first two characters of the reply are dropped and the rest is shown; a reply
+            ' with nothing after them leaves the box unchanged.
             zeroText_outCal.Text = strResponse(0).Substring(2)
         End If
         MainActivity.commDelay = False
@@ -98,7 +98,7 @@ Public Class CalibrateOutput
         MainActivity.commDelay = True
         strResponse(0) = writeComm(commStr)
 
-        If strResponse(0).Length > 0 Then
+        If strResponse(0).Length > 2 Then
             spanText_outCal.Text = strResponse(0).Substring(2)
         End If
         MainActivity.commDelay = False

@@ -14,10 +14,10 @@ Public Class ChangeControllerPassword
             strPassword = strPassword & "0"
         End If
 
-        ' Empty or non-numeric text sends 0000 and leaves the stored password unchanged.
-        If IsNumeric(contPasswordBox.Text) Then
+        ' Anything but one to four digits sends 0000 and leaves the stored password unchanged.
+        Dim digits As Boolean = IsNumeric(contPasswordBox.Text) And contPasswordBox.Text.PadLeft(4, "0"c) Like "####"
+        If digits Then
             strPassword = strPassword & contPasswordBox.Text.PadLeft(4, "0"c)
-            ControllerPassword.controllerPassword = contPasswordBox.Text.PadLeft(4, "0"c)
         Else
             strPassword = strPassword & "0000"
         End If
@@ -28,6 +28,8 @@ Public Class ChangeControllerPassword
         If GetData.strResponse(0) = "$c5" Then
             ' The flag sent is kept as "$c" reads it, "000" for disabled, for the next opening.
             ControllerPassword.controllerPassEnable = strPassword.Substring(2, 1).PadLeft(3, "0"c)
+            ' The password is kept only once the controller has taken it.
+            If digits Then ControllerPassword.controllerPassword = strPassword.Substring(3, 4)
             MainActivity.updatingInfo = False
             Me.Dispose()
         Else

@@ -13,7 +13,7 @@ Public Class GetData
     
     ' put the thread to sleep to handle delays 
     Private Declare Sub Sleep Lib "kernel32" Alias "Sleep" _
-    (ByVal dwMilliseconds As Long)
+    (ByVal dwMilliseconds As Integer)
     ''' <summary>
     ''' Set while an exchange is in progress; other calls to writeComm spin until it clears.
     ''' </summary>
@@ -121,9 +121,11 @@ Public Class GetData
     ''' return path.
     ''' </summary>
     Public Shared Function writeComm(ByVal str As String)
-        ' The wait and the set are one step, so two threads cannot both take the port.
+        ' The wait and the set are one step, so two threads cannot both take the port. The wait
+        ' sleeps between its looks, so it leaves the processor to the exchange it waits for.
         SyncLock writeLock
             Do While writing
+                Thread.Sleep(1)
             Loop
             writing = True
         End SyncLock
@@ -242,11 +244,12 @@ Public Class GetData
         If (strResponse(0).Length >= dateLen) Then
             Try
                 Dim ctrBuildDate = strResponse(0).Substring(0, monthEnd)
-                MainActivity.ctrVersionYear = ctrBuildDate.SubString(7)
-                MainActivity.ctrVersionMonth = ctrBuildDate.SubString(3, 3)
+                MainActivity.ctrVersionYear = ctrBuildDate.SubString(monthEnd - 2)
+                MainActivity.ctrVersionMonth = ctrBuildDate.SubString(monthEnd - 6, 3)
                 Dim ctrBuildTime = strResponse(0).Substring(monthEnd, 8)
-                If strResponse(0).Length >= 18 Then
-                    MainActivity.specialController = strResponse(0).Substring(18, 5)
+                ' The special code follows the date, the time and one separator.
+                If strResponse(0).Length >= dateLen + 6 Then
+                    MainActivity.specialController = strResponse(0).Substring(dateLen + 1, 5)
                 Else
                     MainActivity.specialController = ""
                 End If
@@ -255,7 +258,7 @@ Public Class GetData
 
 
                 ' The "E1218" code enables extra options here and in the level, range, set point
-                ' and cycle limit getters. A reply shorter than 18 characters names no special
+                ' and cycle limit getters. A reply too short to hold the code names no special
                 ' firmware and clears it.
                 If MainActivity.specialController.Equals ("E1218") Then
                     MainActivity.WaterBlendingOptBox.Visible = True
@@ -739,12 +742,13 @@ Public Class GetData
     Public Shared Sub getSetPoints()
         Dim sp() As String = New String() {"No Data", "No Data", "No Data", "No Data", "No Data", "No Data"}
         Dim threadState As Boolean = False
-        ' The update thread is stopped so its polling cannot use the port and strResponse(0)
-        ' during this exchange. It is restarted below only if it was running.
+        ' The update thread is stopped, and waited for, so its polling cannot use the port during
+        ' this exchange. It is restarted below, whatever the reply, only if it was running.
         If My.Forms.m_MainActivity IsNot Nothing And MainActivity.updateThread IsNot Nothing Then
             Try
                 If MainActivity.updateThread.IsAlive Then
-                    MainActivity.updateThread.Abort()
+                    MainActivity.updateThreadStop.Set()
+                    MainActivity.updateThread.Join()
                     threadState = True
                 End If
             Catch ex As NullReferenceException
@@ -760,7 +764,8 @@ Public Class GetData
                 strResponse(0) = strResponse(0).Remove(0, 1)
             End If
 
-            If (strResponse(0).Length >= 20) Then
+            ' An E1218's six fields need 24 characters, the five of other controllers 20.
+            If strResponse(0).Length >= If(MainActivity.specialController.Equals("E1218"), 24, 20) Then
                 ' E1218 is parsed as six four-digit fields with Alarm2 first, and other
                 ' controllers as five starting with stop. Because of this the field-to-box mapping
                 ' differs.
@@ -824,18 +829,20 @@ Public Class GetData
                 MainActivity.alarmTextBox.Text = (sp(4)).PadLeft(3, "0")
 
             End If
-            If threadState Then
-                MainActivity.updateThread = New Thread(AddressOf MainActivity.updateSettings)
-                MainActivity.updateThread.Start()
-            End If
             MainActivity.Alarm2TextBox.ForeColor = Color.Black
             MainActivity.stopTextBox.ForeColor = Color.Black
             MainActivity.lag2TextBox.ForeColor = Color.Black
             MainActivity.lag1TextBox.ForeColor = Color.Black
             MainActivity.leadTextBox.ForeColor = Color.Black
             MainActivity.alarmTextBox.ForeColor = Color.Black
-            MainActivity.sendSetPointsBtn.ForeColor = Color.Black
+            MainActivity.sendSetPointsBtn.BackColor = MainActivity.BackColor
             MainActivity.sendSetPointsBtn.Enabled = False
+        End If
+        If threadState Then
+            MainActivity.updateThreadStop = New ManualResetEvent(False)
+            MainActivity.updateThread = New Thread(AddressOf MainActivity.updateSettings)
+            MainActivity.updateThread.IsBackground = True
+            MainActivity.updateThread.Start()
         End If
 
     End Sub
@@ -1059,11 +1066,11 @@ Public Class GetData
             almStatus = strResponse(0).Substring(2, 1)
         Catch ex As ArgumentOutOfRangeException
 
-        Catch ex As InvalidCastException
-            If (Convert.ToInt16(almStatus) < 1 Or Convert.ToInt16(almStatus) > 4) Then
-                showErrorDialog("Sending the Pump Alarm Enables")
-            End If
         End Try
+        ' A short reply keeps status "0", so it is reported as a failure too.
+        If (Val(almStatus) < 1 Or Val(almStatus) > 4) Then
+            showErrorDialog("Sending the Pump Alarm Enables")
+        End If
     End Sub
 
     Public Shared Sub sendPumpCycleLimits(ByVal p1Time As Integer, ByVal p2Time As Integer, ByVal p3time As Integer, ByVal cycleStop As Integer)

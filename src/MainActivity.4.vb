@@ -14,6 +14,11 @@ Partial Public Class MainActivity
 
     Private Property objWMIService
     Private Property colItems
+    ''' <summary>
+    ''' The default forms of the thread that made this window, which shows them. Each thread has
+    ''' default forms of its own, so the polling thread looks at the shown ones through this.
+    ''' </summary>
+    Private ReadOnly uiForms As My.MyProject.MyForms = My.Forms
 
     Public Sub updateSettings()
         ' Runs on the background thread started in Connect. It reads from the controller, and
@@ -24,8 +29,8 @@ Partial Public Class MainActivity
             If updatingInfo = False Then        'if the controller is being programmed don't get interrupted.
 
                 getTimeDate()
-                If CalibrateInput.Visible = True Then
-                    CalibrateInput.refreshRaw()
+                If uiForms.m_CalibrateInput IsNot Nothing AndAlso uiForms.m_CalibrateInput.Visible = True Then
+                    uiForms.m_CalibrateInput.refreshRaw()
                 End If
                 getLevel()
                 getPumpRunTimes()
@@ -42,13 +47,16 @@ Partial Public Class MainActivity
             End If
 
             ' A closed port means the controller went away. The stop signal is set before
-            ' Disconnect so this loop exits on its next check instead of polling again.
+            ' Disconnect so this loop exits on its next check instead of polling again. The
+            ' window's controls, timer and message belong to its own thread, which runs the rest.
             If Not currentComPort.IsOpen Then
                 updateThreadStop.Set()
-                Disconnect()
-                CloseComPortError()
-                GetCommPorts()
-                MessageBox.Show("The Controller was disconnected.", "DISCONNECTED", MessageBoxButtons.OK)
+                BeginInvoke(Sub()
+                                Disconnect()
+                                CloseComPortError()
+                                GetCommPorts()
+                                MessageBox.Show("The Controller was disconnected.", "DISCONNECTED", MessageBoxButtons.OK)
+                            End Sub)
             End If
 
         Loop While updateThread.IsAlive = True
@@ -312,6 +320,8 @@ Partial Public Class MainActivity
 
             If Not currentComPort.IsOpen Then
                 GetCommPorts()
+                ' Several controllers leave no port to choose; the scan's status says so.
+                If ComPortStatusLbl.Text = "Multiple Controllers Found" Then Return
                 ConnectCom(currentComPort.PortName)
             End If
 
@@ -335,11 +345,11 @@ Partial Public Class MainActivity
                 End If
                 initialLoadComplete = True
 
-                'Start thread to get data from controller
+                'Start thread to get data from controller, with a stop event of its own
+                updateThreadStop = New ManualResetEvent(False)
                 updateThread = New Thread(AddressOf updateSettings)
                 updateThread.IsBackground = True
                 updateThread.Start()
-                updateThreadStop = New ManualResetEvent(False)
 
                 'Start timer to update data displayed in form from the last data received
                 refreshTimer.Interval = 1000

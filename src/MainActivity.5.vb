@@ -260,9 +260,10 @@ Partial Public Class MainActivity
         Dim logPath As String = logFile
         'test to see if we need to generate a new filename otherwise use the currently loaded one.
         If checkPath = True Then
-            ' No separator is added after currentPath, so it must already end with one. Parts are
-            ' not zero-padded: 09:05:01 becomes "951", giving "<logFile>_3-7-<year>_951.csv".
-            logPath = currentPath & logFile & "_" & DateTime.Now.Month.ToString & "-" & DateTime.Now.Day.ToString & "-" & DateTime.Now.Year.ToString & "_" & TimeOfDay.Hour.ToString & TimeOfDay.Minute.ToString & TimeOfDay.Second.ToString & ".csv"
+            ' No separator is added after currentPath, so it must already end with one. The time's
+            ' parts are two digits each: 09:05:01 becomes "090501", giving
+            ' "<logFile>_3-7-<year>_090501.csv".
+            logPath = currentPath & logFile & "_" & DateTime.Now.Month.ToString & "-" & DateTime.Now.Day.ToString & "-" & DateTime.Now.Year.ToString & "_" & TimeOfDay.Hour.ToString("00") & TimeOfDay.Minute.ToString("00") & TimeOfDay.Second.ToString("00") & ".csv"
         End If
         'add header to log file
         outFile(0) = "Item, Alarm, Month, Date, Year, Hours, Minutes, Seconds"
@@ -369,7 +370,7 @@ Partial Public Class MainActivity
         'convert to 12 hour format
         If conHours = 0 Then amPmStatus = "am" : conHours = 12
 
-        Dim timeDateString As String = conMonth.ToString & "/" & conDay.ToString & "/" & "20" & conYear.ToString & " " & conHours.ToString & ":" & conMinutes.ToString & ":" & conSeconds.ToString & " " & amPmStatus
+        Dim timeDateString As String = conMonth.ToString & "/" & conDay.ToString & "/" & "20" & conYear.ToString("00") & " " & conHours.ToString & ":" & conMinutes.ToString & ":" & conSeconds.ToString & " " & amPmStatus
 
         ' The dialog always opens in 24-hour mode with am/pm disabled. The 12-hour string is only
         ' used to set the date picker.
@@ -468,7 +469,7 @@ Partial Public Class MainActivity
             If Not (sendSetPointsBtn.BackColor = Color.Red) Then
                 buttonBackGround = sendSetPointsBtn.BackColor
             End If
-            sendSetPointsBtn.ForeColor = Color.Red
+            sendSetPointsBtn.BackColor = Color.Red
         End If
     End Sub
     Private Sub MiscChanged() Handles cfHOAOn.CheckedChanged, cfHOAOff.CheckedChanged, autoResetOn.CheckedChanged, autoResetOff.CheckedChanged, floatCorrectOn.CheckedChanged, floatCorrectOff.CheckedChanged
@@ -483,7 +484,7 @@ Partial Public Class MainActivity
             If Not (miscSendBtn.BackColor = Color.Red) Then
                 buttonBackGround = miscSendBtn.BackColor
             End If
-            miscSendBtn.ForeColor = Color.Red
+            miscSendBtn.BackColor = Color.Red
         End If
     End Sub
 
@@ -564,7 +565,7 @@ Partial Public Class MainActivity
 
     Public Sub UnitsSend() Handles unitsSendBtn.Click
         Dim confUnits As Integer
-        Dim contUnits As Integer
+        Dim contUnits As Integer = -1
         Dim stringUnits As String
         confUnits = unitsBox.SelectedIndex
 
@@ -577,8 +578,8 @@ Partial Public Class MainActivity
         lblMeasureUnits.ForeColor = Color.Black
         updatingInfo = True
         strResponse(0) = writeComm(stringUnits)
-        ' A reply shorter than three characters is ignored and contUnits stays 0. Then UpdateUnits
-        ' runs only when unit index 0 was sent.
+        ' A reply shorter than three characters leaves contUnits at -1, so the units are not
+        ' updated as if the controller had taken them.
         Try
             contUnits = Val(strResponse(0).Substring(2, 1))
         Catch argex As ArgumentOutOfRangeException

@@ -114,7 +114,7 @@ Partial Public Class MainActivity
         End If
 
         ' Reset the interface colors
-        sendSetPointsBtn.ForeColor = buttonBackGround
+        sendSetPointsBtn.BackColor = buttonBackGround
         ' The button is disabled and the fields reset to black even when the controller rejected
         ' the set points.
         sendSetPointsBtn.Enabled = False
@@ -162,7 +162,7 @@ Partial Public Class MainActivity
         cfHOAOn.ForeColor = Color.Black
 
         miscSendBtn.Enabled = False
-        miscSendBtn.ForeColor = buttonBackGround
+        miscSendBtn.BackColor = buttonBackGround
 
     End Sub
 
@@ -193,12 +193,12 @@ Partial Public Class MainActivity
         currentComPort.Close()
         writing = False
 
-        ' A fresh update thread is started after every command, and a new stop event is then
-        ' created for it.
+        ' A fresh update thread is started after every command, with a new stop event made for
+        ' it first.
+        updateThreadStop = New ManualResetEvent(False)
         updateThread = New Thread(AddressOf updateSettings)
         updateThread.IsBackground = True
         updateThread.Start()
-        updateThreadStop = New ManualResetEvent(False)
 
     End Sub
     'Send a setting/command expecting a response
@@ -225,10 +225,10 @@ Partial Public Class MainActivity
         currentComPort.Close()
         writing = False
 
+        updateThreadStop = New ManualResetEvent(False)
         updateThread = New Thread(AddressOf updateSettings)
         updateThread.IsBackground = True
         updateThread.Start()
-        updateThreadStop = New ManualResetEvent(False)
 
         Return strResponse(0)
 
@@ -337,7 +337,7 @@ Partial Public Class MainActivity
 
         ' A short reply leaves the defaults: address 1 and speed code 0 (9600 baud). The address
         ' is in characters 2-4 and the speed code in character 5.
-        If returnstring.Length > 4 Then
+        If returnstring.Length > 5 Then
             modBusAdd = returnstring.Substring(2, 3)
             modBusSpd = returnstring.Substring(5, 1)
         End If
@@ -388,7 +388,9 @@ Partial Public Class MainActivity
             ' strResponse(totalLogs). strResponse must therefore have room for totalLogs + 1
             ' replies.
             For i = 1 To totalLogs
-                strResponse(i) = writeComm("!v")
+                ' A short entry is filled out with blanks to its 17 characters, so its missing
+                ' fields read as empty.
+                strResponse(i) = writeComm("!v").PadRight(17)
             Next
         End If
 

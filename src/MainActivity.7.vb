@@ -185,10 +185,10 @@ Partial Public Class MainActivity
             Alarm2.Visible = True
             Alarm2TextBox.Visible = True
         Else
-            If (numOfPumps < 2) Then
+            If (numOfPumps >= 2) Then
                 lag1TextBox.Enabled = True
             End If
-            If (numOfPumps < 3) Then
+            If (numOfPumps >= 3) Then
                 lag2TextBox.Enabled = True
             End If
             Alarm2.Visible = False

@@ -60,67 +60,83 @@ Partial Public Class MainActivity
 
         ElseIf prevUnitsIndex = 5 And Not num = 5 Then
 
-            ' Each box must hold a ' before a ", as the branch above writes them. Otherwise
-            ' IndexOf returns -1 and Substring throws.
+            ' A box that holds a ' and a ", as the branch above writes them, is converted; one
+            ' without them, such as a plain number typed in, stays as it is.
             Dim posQuote As Integer
-            posQuote = aInZeroBox.Text.IndexOf("'"c)
-            ft = aInZeroBox.Text.Substring(0, posQuote)
-            ' Here inches holds the length of the inch digits, not an inch value.
-            inches = aInZeroBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = aInZeroBox.Text.Substring(posQuote + 1, inches)
-            ' The result is whole inches; for example, 2'06" gives 2 * 12 + 6 = 30.
-            temp = ft * 12 + temp
-            aInZeroBox.Text = temp.ToString
+            If aInZeroBox.Text.Contains("'") And aInZeroBox.Text.Contains(Chr(34)) Then
+                posQuote = aInZeroBox.Text.IndexOf("'"c)
+                ft = aInZeroBox.Text.Substring(0, posQuote)
+                ' Here inches holds the length of the inch digits, not an inch value.
+                inches = aInZeroBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = aInZeroBox.Text.Substring(posQuote + 1, inches)
+                ' The result is whole inches; for example, 2'06" gives 2 * 12 + 6 = 30.
+                temp = ft * 12 + temp
+                aInZeroBox.Text = temp.ToString
+            End If
 
-            posQuote = aInRangeBox.Text.IndexOf("'"c)
-            ft = aInRangeBox.Text.Substring(0, posQuote)
-            inches = aInRangeBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = aInRangeBox.Text.Substring(posQuote + 1, inches)
-            temp = ft * 12 + temp
-            aInRangeBox.Text = temp.ToString
+            If aInRangeBox.Text.Contains("'") And aInRangeBox.Text.Contains(Chr(34)) Then
+                posQuote = aInRangeBox.Text.IndexOf("'"c)
+                ft = aInRangeBox.Text.Substring(0, posQuote)
+                inches = aInRangeBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = aInRangeBox.Text.Substring(posQuote + 1, inches)
+                temp = ft * 12 + temp
+                aInRangeBox.Text = temp.ToString
+            End If
 
-            posQuote = Alarm2TextBox.Text.IndexOf("'"c)
-            ft = Alarm2TextBox.Text.Substring(0, posQuote)
-            inches = Alarm2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = Alarm2TextBox.Text.Substring(posQuote + 1, inches)
-            temp = ft * 12 + temp
-            Alarm2TextBox.Text = temp.ToString
+            If Alarm2TextBox.Text.Contains("'") And Alarm2TextBox.Text.Contains(Chr(34)) Then
+                posQuote = Alarm2TextBox.Text.IndexOf("'"c)
+                ft = Alarm2TextBox.Text.Substring(0, posQuote)
+                inches = Alarm2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = Alarm2TextBox.Text.Substring(posQuote + 1, inches)
+                temp = ft * 12 + temp
+                Alarm2TextBox.Text = temp.ToString
+            End If
 
             ' ++++++++++++++++++ GRID VIEW VALUES (Level Sensor) ++++++++++++++++++++++++++
-            posQuote = stopTextBox.Text.IndexOf("'"c)
-            ft = stopTextBox.Text.Substring(0, posQuote)
-            inches = stopTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = stopTextBox.Text.Substring(posQuote + 1, inches)
-            temp = ft * 12 + temp
-            stopTextBox.Text = temp.ToString
+            If stopTextBox.Text.Contains("'") And stopTextBox.Text.Contains(Chr(34)) Then
+                posQuote = stopTextBox.Text.IndexOf("'"c)
+                ft = stopTextBox.Text.Substring(0, posQuote)
+                inches = stopTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = stopTextBox.Text.Substring(posQuote + 1, inches)
+                temp = ft * 12 + temp
+                stopTextBox.Text = temp.ToString
+            End If
 
-            posQuote = leadTextBox.Text.IndexOf("'"c)
-            ft = leadTextBox.Text.Substring(0, posQuote)
-            inches = leadTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = leadTextBox.Text.Substring(posQuote + 1, inches)
-            temp = ft * 12 + temp
-            leadTextBox.Text = temp.ToString
+            If leadTextBox.Text.Contains("'") And leadTextBox.Text.Contains(Chr(34)) Then
+                posQuote = leadTextBox.Text.IndexOf("'"c)
+                ft = leadTextBox.Text.Substring(0, posQuote)
+                inches = leadTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = leadTextBox.Text.Substring(posQuote + 1, inches)
+                temp = ft * 12 + temp
+                leadTextBox.Text = temp.ToString
+            End If
 
-            posQuote = lag1TextBox.Text.IndexOf("'"c)
-            ft = lag1TextBox.Text.Substring(0, posQuote)
-            inches = lag1TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = lag1TextBox.Text.Substring(posQuote + 1, inches)
-            temp = ft * 12 + temp
-            lag1TextBox.Text = temp.ToString
+            If lag1TextBox.Text.Contains("'") And lag1TextBox.Text.Contains(Chr(34)) Then
+                posQuote = lag1TextBox.Text.IndexOf("'"c)
+                ft = lag1TextBox.Text.Substring(0, posQuote)
+                inches = lag1TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = lag1TextBox.Text.Substring(posQuote + 1, inches)
+                temp = ft * 12 + temp
+                lag1TextBox.Text = temp.ToString
+            End If
 
-            posQuote = lag2TextBox.Text.IndexOf("'"c)
-            ft = lag2TextBox.Text.Substring(0, posQuote)
-            inches = lag2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = lag2TextBox.Text.Substring(posQuote + 1, inches)
-            temp = ft * 12 + temp
-            lag2TextBox.Text = temp.ToString
+            If lag2TextBox.Text.Contains("'") And lag2TextBox.Text.Contains(Chr(34)) Then
+                posQuote = lag2TextBox.Text.IndexOf("'"c)
+                ft = lag2TextBox.Text.Substring(0, posQuote)
+                inches = lag2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = lag2TextBox.Text.Substring(posQuote + 1, inches)
+                temp = ft * 12 + temp
+                lag2TextBox.Text = temp.ToString
+            End If
 
-            posQuote = alarmTextBox.Text.IndexOf("'"c)
-            ft = alarmTextBox.Text.Substring(0, posQuote)
-            inches = alarmTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-            temp = alarmTextBox.Text.Substring(posQuote + 1, inches)
-            temp = ft * 12 + temp
-            alarmTextBox.Text = temp.ToString
+            If alarmTextBox.Text.Contains("'") And alarmTextBox.Text.Contains(Chr(34)) Then
+                posQuote = alarmTextBox.Text.IndexOf("'"c)
+                ft = alarmTextBox.Text.Substring(0, posQuote)
+                inches = alarmTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = alarmTextBox.Text.Substring(posQuote + 1, inches)
+                temp = ft * 12 + temp
+                alarmTextBox.Text = temp.ToString
+            End If
 
         End If
 

@@ -140,7 +140,7 @@ Partial Public Class MainActivity
     ''' Once Set, a ManualResetEvent stays signalled until Reset, so every waiter sees the stop
     ''' request. It is Nothing until created, and waiting on it before then throws.
     ''' </summary>
-    Protected updateThreadStop As ManualResetEvent
+    Friend updateThreadStop As ManualResetEvent
 
     'simulation Flags
     ''' <summary>

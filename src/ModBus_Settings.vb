@@ -15,7 +15,7 @@ Public Class ModBus_Settings
         Dim addy As String
 
         ' Pads the address to three digits, so "7" becomes "007". Addresses outside the Modbus
-        ' range are replaced by 1 or 247.
+        ' range are replaced by 001 or 247.
         addy = mbAddress_Text.Text.PadLeft(3, "0"c)
 
         If Val(addy) > 247 Then
@@ -23,7 +23,7 @@ Public Class ModBus_Settings
             addy = "247"
         ElseIf Val(addy) < 1 Then
 
-            addy = "1"
+            addy = "001"
 
         End If
 

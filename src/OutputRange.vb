@@ -10,23 +10,36 @@ Public Class OutputRange
     Private Sub SendButtonClick() Handles outRngSnd.Click
         Dim strAO As String = "$o"
 
-        If ((MainActivity.specialController.Equals("E1218")) And (MainActivity.unitsBox.SelectedIndex = 5) And (lowOutRange.Text.Contains("'") And lowOutRange.Text.Contains(Chr(34)))) Then
+        ' A value with a foot mark and then an inch mark is in feet and inches; either end may be.
+        Dim lowFeetInches As Boolean = lowOutRange.Text.Contains("'") And lowOutRange.Text.IndexOf("'"c) < lowOutRange.Text.IndexOf(Chr(34))
+        Dim highFeetInches As Boolean = highOutRange.Text.Contains("'") And highOutRange.Text.IndexOf("'"c) < highOutRange.Text.IndexOf(Chr(34))
+        If ((MainActivity.specialController.Equals("E1218")) And (MainActivity.unitsBox.SelectedIndex = 5) And (lowFeetInches Or highFeetInches)) Then
             'This is for the feet and inches command for low
             Dim indexOfInch As Integer = lowOutRange.Text.IndexOf("'"c)
-            Dim feetString As String = lowOutRange.Text.Substring(0, indexOfInch)
-            Dim feet As Integer = CInt(feetString)
-            Dim inchString As String = lowOutRange.Text.Substring(indexOfInch + 1, lowOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
-            Dim inch As Integer = CInt(inchString)
+            ' A value without the marks is taken as inches, as the warning says.
+            Dim feetString As String = ""
+            Dim inchString As String = lowOutRange.Text
+            If lowFeetInches Then
+                feetString = lowOutRange.Text.Substring(0, indexOfInch)
+                inchString = lowOutRange.Text.Substring(indexOfInch + 1, lowOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
+            End If
+            ' Val reads a part that holds no number, such as an empty one, as 0.
+            Dim feet As Integer = Val(feetString)
+            Dim inch As Integer = Val(inchString)
             ' Converts to whole inches, e.g. 5'6" gives 66, sent as "0066".
             inch += feet * 12
             strAO = strAO & inch.ToString().PadLeft(4, "0"c)
 
             'This is for the feet and inches command for high
             indexOfInch = highOutRange.Text.IndexOf("'"c)
-            feetString = highOutRange.Text.Substring(0, indexOfInch)
-            feet = CInt(feetString)
-            inchString = highOutRange.Text.Substring(indexOfInch + 1, highOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
-            inch = CInt(inchString)
+            feetString = ""
+            inchString = highOutRange.Text
+            If highFeetInches Then
+                feetString = highOutRange.Text.Substring(0, indexOfInch)
+                inchString = highOutRange.Text.Substring(indexOfInch + 1, highOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
+            End If
+            feet = Val(feetString)
+            inch = Val(inchString)
             inch += (feet * 12)
             strAO = strAO & inch.ToString().PadLeft(4, "0"c)
         Else

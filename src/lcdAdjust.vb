@@ -18,16 +18,17 @@ Public Class lcdAdjust
         tempContrast = lcdCont_TextBox.Text.PadLeft(2, "0"c)
         ' Contrast is checked first, so a bad backlight entry goes unflagged while contrast is
         ' invalid.
-        If Not IsNumeric(tempContrast) Then
+        ' Each value is two digits, as the command's fixed layout needs.
+        If Not tempContrast Like "##" Then
             cont_Invalid.Visible = True
             Exit Sub
         End If
 
 
         ' PadLeft only lengthens: "5" becomes "05", empty becomes "00", "123" stays three
-        ' characters.
+        ' characters and is refused.
         tempBacklight = lcdBL_TextBox.Text.PadLeft(2, "0"c)
-        If Not IsNumeric(tempBacklight) Then
+        If Not tempBacklight Like "##" Then
             bl_Invalid.Visible = True
             Exit Sub
         End If

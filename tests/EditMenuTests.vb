@@ -47,6 +47,12 @@ Public Class EditMenuTests
         Ui.ClickOn(window.lvlTextBox)
         Dim dialog = Ui.Read(Function() Ui.Forms().lcdAdjust)
         Assert.Equal("28 20", Ui.Read(Function() dialog.lcdCont_TextBox.Text & " " & dialog.lcdBL_TextBox.Text))
+        ' A value of three digits is refused.
+        Ui.Run(Sub()
+                   dialog.lcdCont_TextBox.Text = "123"
+                   dialog.sendButton_lcd.PerformClick()
+               End Sub)
+        Assert.True(Ui.Read(Function() dialog.cont_Invalid.Visible And Not dialog.IsDisposed))
         Ui.Run(Sub()
                    dialog.lcdCont_TextBox.Text = "30"
                    dialog.lcdBL_TextBox.Text = "25"
@@ -72,6 +78,18 @@ Public Class EditMenuTests
         Ui.Run(Sub() window.ModBus_ToolStripMenuItem.PerformClick())
         dialog = Ui.Read(Function() Ui.Forms().ModBus_Settings)
         Assert.True(Ui.Read(Function() dialog.mbAddress_Text.Text = "7" And dialog.baud115200.Checked))
+        ' An empty address is sent as the lowest, in three digits.
+        Ui.Run(Sub()
+                   dialog.mbAddress_Text.Text = ""
+                   dialog.sendBtn_mbConfig.PerformClick()
+               End Sub)
+        Assert.Contains("$r0014", File.ReadAllText(Ui.PlainPort & ".log"))
+
+        ' A reply without its speed code shows the defaults.
+        window = Ui.ConnectedWith("modbus", "001,")
+        Ui.Run(Sub() window.ModBus_ToolStripMenuItem.PerformClick())
+        dialog = Ui.Read(Function() Ui.Forms().ModBus_Settings)
+        Assert.True(Ui.Read(Function() dialog.mbAddress_Text.Text = "1" And dialog.baud9600.Checked))
         Ui.Run(Sub() dialog.cancelBtn_mbConfig.PerformClick())
     End Sub
 
@@ -90,6 +108,18 @@ Public Class EditMenuTests
         dialog = Ui.Read(Function() Ui.Forms().OutputRange)
         Assert.Equal("4.0 25.5", Ui.Read(Function() dialog.lowOutRange.Text & " " & dialog.highOutRange.Text))
         Ui.Run(Sub() dialog.outRngCancel.PerformClick())
+
+        ' On an E1218 in FT+IN, feet and inches with no feet, and plain inches, are sent in inches.
+        window = Ui.ConnectedWith("units", "5", Ui.E1218Port)
+        Ui.Run(Sub() window.ToolStripMenu_OutRange.PerformClick())
+        dialog = Ui.Read(Function() Ui.Forms().OutputRange)
+        Ui.Run(Sub()
+                   dialog.lowOutRange.Text = "'6"""
+                   dialog.highOutRange.Text = "30"
+                   dialog.outRngSnd.PerformClick()
+               End Sub)
+        Assert.True(Ui.Read(Function() dialog.IsDisposed))
+        Assert.Contains("$o00060030", File.ReadAllText(Ui.E1218Port & ".log"))
     End Sub
 
     <Fact>
@@ -125,6 +155,11 @@ Public Class EditMenuTests
                End Sub)
         calibration = reopen(calibration)
         Assert.Equal("0100 2900", Ui.Read(Function() calibration.zeroText.Text & " " & calibration.spanText.Text))
+        ' After a send, the polling reads the open dialog's raw value again each second.
+        Dim reads = Function() File.ReadAllLines(Ui.PlainPort & ".log").Count(Function(line) line = "$s97")
+        Ui.Run(Sub() calibration.sendButton_inCal.PerformClick())
+        Dim before As Integer = reads()
+        Ui.WaitFor(Function() reads() >= before + 2)
         Ui.Run(Sub() calibration.cancelButton_inCal.PerformClick())
     End Sub
 

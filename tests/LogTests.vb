@@ -16,6 +16,12 @@ Public Class LogTests
         Ui.Answer("Clear Logs", "Yes")
         Ui.Run(Sub() window.refreshLogsbtn.PerformClick())
         Assert.StartsWith("There are: 0 log entries.", Ui.Read(Function() window.logTextBox.Text))
+
+        ' An entry cut short shows what it holds.
+        window = Ui.ConnectedWith("log", "0020402")
+        Ui.ShowTab(window, window.LogTab)
+        Ui.Run(Sub() window.refreshLogsbtn.PerformClick())
+        Assert.Contains("Pump 002 Alarm:Seal Failure" & Environment.NewLine & "February, ", Ui.Read(Function() window.logTextBox.Text))
     End Sub
 
     <Fact>

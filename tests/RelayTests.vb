@@ -37,6 +37,14 @@ Public Class RelayTests
         Ui.Run(Sub() window.SendAlarmEnables.PerformClick())
         window = Ui.Connected()
         Assert.Equal("False True True True", Ui.Read(Function() String.Join(" ", window.SpareEnable.Checked, window.ContactFailEnable.Checked, window.SealFailEnable.Checked, window.OverTempEnable.Checked)))
+
+        ' A controller that gives no answer is reported.
+        Ui.StopPolling(window)
+        Ui.Unplug()
+        Ui.ShowTab(window, window.RelayTab)
+        Ui.ClickOn(window.SpareEnable)
+        Ui.Post(Sub() window.SendAlarmEnables.PerformClick())
+        Assert.Equal("Error in Sending the Pump Alarm Enables", Ui.Answer("Error", "OK"))
     End Sub
 
     <Fact>

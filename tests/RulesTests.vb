@@ -38,6 +38,8 @@ Public Class RulesTests
                    updateUnits.Invoke(window, {5})
                End Sub)
         Assert.All(Ui.Read(Function() boxes().Select(Function(b) b.Text).ToList()), Sub(text) Assert.Equal("2'06""", text))
+        ' A plain number typed in FT+IN stays as it is.
+        Ui.Run(Sub() window.stopTextBox.Text = "30")
         Ui.Run(Sub() updateUnits.Invoke(window, {2}))
         Assert.All(Ui.Read(Function() boxes().Select(Function(b) b.Text).ToList()), Sub(text) Assert.Equal("30", text))
         Assert.Equal("M", Ui.Read(Function() window.lblAinRangeUnit.Text))

@@ -25,6 +25,9 @@ Public Class SendTests
                End Sub)
         window = Ui.Connected(Ui.E1218Port)
         Assert.Equal("12.5 2.0 4.0 6.0 8.0 10.0", Ui.Read(Function() String.Join(" ", window.Alarm2TextBox.Text, window.stopTextBox.Text, window.leadTextBox.Text, window.lag1TextBox.Text, window.lag2TextBox.Text, window.alarmTextBox.Text)))
+        ' A reply one field short has no set points to show.
+        window = Ui.ConnectedWith("alarm2", "", Ui.E1218Port)
+        Assert.Equal("No Data", Ui.Read(Function() window.Alarm2TextBox.Text))
     End Sub
 
     <Fact>

@@ -22,8 +22,12 @@ Public Class SettingsFileTests
         Open(window, Saved)
         Ui.Answer("Send to Controller", "No")
         Assert.Equal("4.5", Ui.Read(Function() window.stopTextBox.Text))
+        Dim polling = window.updateThread
         Ui.Answer("Refresh from Controller", "Yes")
         Ui.WaitFor(Function() window.stopTextBox.Text = "2.0")
+        ' The set point read stopped the polling between its exchanges, and it goes on in the
+        ' background, where it ends with the program.
+        Assert.True(polling.ThreadState = Threading.ThreadState.Stopped And window.updateThread.IsBackground)
 
         Open(window, Saved)
         Ui.Answer("Send to Controller", "Yes")

@@ -16,6 +16,10 @@ Public Class StartTests
         Assert.Equal("SYSTEM-VERSION NUMBER: N/A (Simulation Only)", Ui.Read(Function() window.FirmwareLabelStat.Text.Trim()))
         Ui.Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
         window.updateThread.Join(3000)
+        ' Connect with several controllers attached connects to none of them.
+        Environment.SetEnvironmentVariable("MODEL430_PORTS", Ui.PlainPort & ":" & Ui.E1218Port)
+        Ui.Run(Sub() window.ConnectToolStripMenuItem.PerformClick())
+        Assert.Equal("Connect Multiple Controllers Found", Ui.Read(Function() window.ConnectToolStripMenuItem.Text & " " & window.ComPortStatusLbl.Text))
         For Each [case] In {({"", "Model 430 Not Found"}), ({Ui.PlainPort & ":" & Ui.E1218Port, "Multiple Controllers Found"}), ({Ui.PlainPort, "Model 430 Connected on: " & Ui.PlainPort})}
             Environment.SetEnvironmentVariable("MODEL430_PORTS", [case](0))
             Ui.Run(Sub() window.ToolStripContScan.PerformClick())

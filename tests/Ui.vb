@@ -152,6 +152,31 @@ Public Module Ui
         Return window
     End Function
 
+    ''' <summary>
+    ''' The main window connected, fresh, to a stand-in that starts from its data file with the setting
+    ''' given in place of its own; the file is put back once the stand-in has read it.
+    ''' </summary>
+    Public Function ConnectedWith(ByVal setting As String, ByVal value As String, Optional ByVal ports As String = Nothing) As MainActivity
+        Dim data As String = Environment.GetEnvironmentVariable("MODEL430_DATA")
+        Dim lines As String() = File.ReadAllLines(data)
+        File.WriteAllLines(data, lines.Select(Function(line) If(line.StartsWith(setting & "="), setting & "=" & value, line)))
+        Try
+            Return Connected(ports, fresh:=True)
+        Finally
+            File.WriteAllLines(data, lines)
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The controller's cable pulled, as the program sees it: the port closes and its device is gone.
+    ''' </summary>
+    Public Sub Unplug()
+        Run(Sub()
+                MainActivity.currentComPort.Close()
+                MainActivity.currentComPort.PortName = PlainPort & ".unplugged"
+            End Sub)
+    End Sub
+
     Public Sub ShowTab(ByVal window As MainActivity, ByVal tab As TabPage)
         Run(Sub() window.mainTabControl.SelectedTab = tab)
     End Sub
