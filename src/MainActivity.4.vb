@@ -29,8 +29,10 @@ Partial Public Class MainActivity
             If updatingInfo = False Then        'if the controller is being programmed don't get interrupted.
 
                 getTimeDate()
-                If uiForms.m_CalibrateInput IsNot Nothing AndAlso uiForms.m_CalibrateInput.Visible = True Then
-                    uiForms.m_CalibrateInput.refreshRaw()
+                ' Read once: the window's thread may put a new dialog in its place meanwhile.
+                Dim calibration As CalibrateInput = uiForms.m_CalibrateInput
+                If calibration IsNot Nothing AndAlso calibration.Visible = True Then
+                    calibration.refreshRaw()
                 End If
                 getLevel()
                 getPumpRunTimes()
