@@ -1,5 +1,0 @@
-Partial Public Class MainActivity
-
-    Inherits System.Windows.Forms.Form
-
-End Class
