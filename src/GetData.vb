@@ -53,15 +53,13 @@ Public Class GetData
     ''' command, modulo 256, as uppercase hex. Example: "$a" is 36 + 97 = 133, sent as "$a85".
     ''' </summary>
     Private Shared Function genChkSm(ByVal data As String)
-        Dim sb As StringBuilder = New StringBuilder()
         Dim characters As Byte() = Encoding.ASCII.GetBytes(data)
         Dim sum As Integer = 0
         For x As Integer = 0 To characters.Length - 1
             sum += characters(x)
         Next
         sum = sum Mod 256
-        sb.Append(sum.ToString("X"))
-        data += sb.ToString()
+        data += sum.ToString("X")
         Return data
     End Function
     ''' <summary>
@@ -71,7 +69,6 @@ Public Class GetData
     ''' </summary>
     Public Shared Function getChkSm(ByRef data As String)
         ' Break apart checksum and make two strings - data string and checksum string
-        Dim sb As StringBuilder = New StringBuilder()
         Dim checksum As Integer
         Dim checksumStr As String
         Dim index As Integer = data.Length - 1
@@ -103,7 +100,6 @@ Public Class GetData
             sum += characters(x)
         Next
         sum = sum Mod 256
-        sb.Append(sum.ToString("X"))
         If checksum = sum Then
             data = data.Substring(0, index - 1)
             MainActivity.ChkSumError.Text = ""
@@ -439,11 +435,11 @@ Public Class GetData
     Public Shared Sub getLevel()
         Dim units As Integer
 
-        Dim sfact As String = "No Data"
+        Dim levelText As String = "No Data"
         strResponse(0) = writeComm("$e")
-        ' strLen is the last index, not the length, so the check needs at least five characters.
-        Dim strLen As Integer = strResponse(0).Length - 1
-        If (strLen >= 4) Then ' have we a valid response?
+        ' The check needs at least five characters.
+        Dim lastIndex As Integer = strResponse(0).Length - 1
+        If (lastIndex >= 4) Then ' have we a valid response?
             ' Pass selection for units to Models
             units = Val(strResponse(0).Substring(0, 1)) 'get measurement unit type
             If MainActivity.specialController.Equals ("E1218") Then
@@ -465,33 +461,33 @@ Public Class GetData
             If (units < 5) Then
                 ' Everything after the unit digit is kept, with zeros trimmed and padded to three:
                 ' "2012" gives "012 M".
-                sfact = strResponse(0).Substring(1, strLen).TrimStart("0").PadLeft(3, "0") ' get units factor
+                levelText = strResponse(0).Substring(1, lastIndex).TrimStart("0").PadLeft(3, "0")
                 Select Case (units)
                     Case 0
-                        sfact = sfact + " FT"
+                        levelText = levelText + " FT"
                     Case 1
-                        sfact = sfact + " IN"
+                        levelText = levelText + " IN"
                     Case 2
-                        sfact = sfact + " M"
+                        levelText = levelText + " M"
                     Case 3
-                        sfact = sfact + " PI"
+                        levelText = levelText + " PI"
                     Case 4
-                        sfact = sfact + " KM"
+                        levelText = levelText + " KM"
                 End Select
             End If
             If ((units = 5) And (MainActivity.specialController.Equals ("E1218"))) Then
                 ' Feet+inches: the value times ten is taken as inches and split with integer
                 ' division. Example: 19 gives 190, 190 \ 12 = 15, remainder 10, shown as 15'10".
-                Dim tempHolder As Integer = (Val(strResponse(0).Substring(1, strLen)) * 10)
+                Dim tempHolder As Integer = (Val(strResponse(0).Substring(1, lastIndex)) * 10)
                 Dim tempFeet As Integer = tempHolder \ 12
                 Dim tempInches As Integer = tempHolder Mod 12
-                sfact = (tempFeet).ToString() + "'"
-                sfact = sfact + tempInches.ToString().PadLeft(2, "0") + Chr(34)
+                levelText = (tempFeet).ToString() + "'"
+                levelText = levelText + tempInches.ToString().PadLeft(2, "0") + Chr(34)
             End If
         End If
 
         ' Stays "No Data" when the reply is too short or the unit code has no format.
-        controllerLevel = (sfact)
+        controllerLevel = (levelText)
         MainActivity.lblMeasureUnits.ForeColor = Color.Black
         MainActivity.unitsSendBtn.BackColor = MainActivity.BackColor
         MainActivity.unitsSendBtn.Enabled = False
@@ -499,16 +495,16 @@ Public Class GetData
 
     Public Shared Sub getPumpRunTimes()
         Dim pumpRuntimeHrs() As String = New String() {"No Data", "No Data", "No Data"}
-        Dim pumpRuntime10Mins() As String = New String() {"No Data", "No Data", "No Data"}
-        Dim pumpRuntime10Secs() As String = New String() {"No Data", "No Data", "No Data"}
+        Dim pumpRuntimeTenthHours() As String = New String() {"No Data", "No Data", "No Data"}
+        Dim pumpRuntimeTenthSecs() As String = New String() {"No Data", "No Data", "No Data"}
         strResponse(0) = writeComm("$f")
         ' Each pump has a 16-character block at offset 0, 16 or 32: run flag, auto digit, hand
         ' digit, error digit, six-digit hours at 4, a digit counted as 6 minutes each at 11, and
         ' four digits in tenths of a second at 12. The last character of the whole reply is the
         ' alarm relay.
         If (strResponse(0).Length >= 16 And MainActivity.numOfPumps >= 1) Then
-            Dim hoaModeP1 As Integer
-            Dim hoaModeTemp1 As Integer
+            Dim autoOnOff As Integer
+            Dim handOnOff As Integer
             Try
                 If (CInt(strResponse(0).Substring(0, 1)) = 1) Then ' find out current status and act accordingly
                     pumpStatus(0) = True
@@ -520,13 +516,13 @@ Public Class GetData
                 ''                 adjust form LEDs and other
                 ' radio buttons accordingly 
                 '  Decode HOA (man on auto off)
-                hoaModeP1 = CInt(strResponse(0).Substring(1, 1))    ' first digit is auto
-                hoaModeTemp1 = CInt(strResponse(0).Substring(2, 1))  ' second digit is hand
+                autoOnOff = CInt(strResponse(0).Substring(1, 1))    ' first digit is auto
+                handOnOff = CInt(strResponse(0).Substring(2, 1))  ' second digit is hand
                 ' Auto only gives 1 and hand only gives 2; both set or neither is shown as off.
-                If hoaModeP1 = 1 And hoaModeTemp1 = 0 Then ' auto
+                If autoOnOff = 1 And handOnOff = 0 Then ' auto
                     pumpHOA(0) = 1
                     MainActivity.p1Auto.Checked = True
-                ElseIf hoaModeTemp1 = 1 And hoaModeP1 = 0 Then ''''''''''hand
+                ElseIf handOnOff = 1 And autoOnOff = 0 Then ''''''''''hand
                     pumpHOA(0) = 2
                     MainActivity.p1Hand.Checked = True
                 Else ' off
@@ -540,8 +536,8 @@ Public Class GetData
                 End If
 
                 pumpRuntimeHrs(0) = strResponse(0).Substring(4, 6)
-                pumpRuntime10Mins(0) = strResponse(0).Substring(11, 1)
-                pumpRuntime10Secs(0) = strResponse(0).Substring(12, 4)
+                pumpRuntimeTenthHours(0) = strResponse(0).Substring(11, 1)
+                pumpRuntimeTenthSecs(0) = strResponse(0).Substring(12, 4)
             Catch ex As ArgumentOutOfRangeException
 
                 ' A short block returns before the alarm LED and run time labels are updated.
@@ -552,12 +548,12 @@ Public Class GetData
             MainActivity.p1Off.Checked = True
             ' Absent pumps get "0" so the totals below show 0:00:00.
             pumpRuntimeHrs(0) = 0
-            pumpRuntime10Mins(0) = 0
-            pumpRuntime10Secs(0) = 0
+            pumpRuntimeTenthHours(0) = 0
+            pumpRuntimeTenthSecs(0) = 0
         End If
         If (strResponse(0).Length >= 32 And MainActivity.numOfPumps >= 2) Then
-            Dim hoaModeP2 As Integer
-            Dim hoaModeTemp2 As Integer
+            Dim autoOnOff As Integer
+            Dim handOnOff As Integer
             Try
                 If (CInt(strResponse(0).Substring(16, 1)) = 1) Then ' find out current status and act accordingly
                     pumpStatus(1) = True
@@ -569,12 +565,12 @@ Public Class GetData
                 ''                 adjust form LEDs and other
                 ' radio buttons accordingly 
                 '  Decode HOA (man on auto off)
-                hoaModeP2 = CInt(strResponse(0).Substring(17, 1))    ' first digit is auto
-                hoaModeTemp2 = CInt(strResponse(0).Substring(18, 1))  ' second digit is hand
-                If hoaModeP2 = 1 And hoaModeTemp2 = 0 Then ' auto
+                autoOnOff = CInt(strResponse(0).Substring(17, 1))    ' first digit is auto
+                handOnOff = CInt(strResponse(0).Substring(18, 1))  ' second digit is hand
+                If autoOnOff = 1 And handOnOff = 0 Then ' auto
                     pumpHOA(1) = 1
                     MainActivity.p2Auto.Checked = True
-                ElseIf hoaModeTemp2 = 1 And hoaModeP2 = 0 Then ''''''''''hand
+                ElseIf handOnOff = 1 And autoOnOff = 0 Then ''''''''''hand
                     pumpHOA(1) = 2
                     MainActivity.p2Hand.Checked = True
                 Else ' off
@@ -589,8 +585,8 @@ Public Class GetData
                 End If
 
                 pumpRuntimeHrs(1) = strResponse(0).Substring(20, 6)
-                pumpRuntime10Mins(1) = strResponse(0).Substring(27, 1)
-                pumpRuntime10Secs(1) = strResponse(0).Substring(28, 4)
+                pumpRuntimeTenthHours(1) = strResponse(0).Substring(27, 1)
+                pumpRuntimeTenthSecs(1) = strResponse(0).Substring(28, 4)
             Catch ex As ArgumentOutOfRangeException
                 Return
             End Try
@@ -598,12 +594,12 @@ Public Class GetData
             MainActivity.p2LED.Image = My.Resources.led_off
             MainActivity.p2Off.Checked = True
             pumpRuntimeHrs(1) = 0
-            pumpRuntime10Mins(1) = 0
-            pumpRuntime10Secs(1) = 0
+            pumpRuntimeTenthHours(1) = 0
+            pumpRuntimeTenthSecs(1) = 0
         End If
         If (strResponse(0).Length >= 48 And MainActivity.numOfPumps >= 3) Then
-            Dim hoaModeP3 As Integer
-            Dim hoaModeTemp3 As Integer
+            Dim autoOnOff As Integer
+            Dim handOnOff As Integer
             Try
                 If (CInt(strResponse(0).Substring(32, 1)) = 1) Then ' find out current status and act accordingly
                     pumpStatus(2) = True
@@ -615,12 +611,12 @@ Public Class GetData
                 ''                 adjust form LEDs and other
                 ' radio buttons accordingly 
                 '  Decode HOA (man on auto off)
-                hoaModeP3 = CInt(strResponse(0).Substring(33, 1))    ' first digit is auto
-                hoaModeTemp3 = CInt(strResponse(0).Substring(34, 1))  ' second digit is hand
-                If hoaModeP3 = 1 And hoaModeTemp3 = 0 Then ' auto
+                autoOnOff = CInt(strResponse(0).Substring(33, 1))    ' first digit is auto
+                handOnOff = CInt(strResponse(0).Substring(34, 1))  ' second digit is hand
+                If autoOnOff = 1 And handOnOff = 0 Then ' auto
                     pumpHOA(2) = 1
                     MainActivity.p3Auto.Checked = True
-                ElseIf hoaModeTemp3 = 1 And hoaModeP3 = 0 Then ''''''''''hand
+                ElseIf handOnOff = 1 And autoOnOff = 0 Then ''''''''''hand
                     pumpHOA(2) = 2
                     MainActivity.p3Hand.Checked = True
                 Else ' off
@@ -635,23 +631,23 @@ Public Class GetData
                 End If
 
                 pumpRuntimeHrs(2) = strResponse(0).Substring(36, 6)
-                pumpRuntime10Mins(2) = strResponse(0).Substring(43, 1)
-                pumpRuntime10Secs(2) = strResponse(0).Substring(44, 4)
+                pumpRuntimeTenthHours(2) = strResponse(0).Substring(43, 1)
+                pumpRuntimeTenthSecs(2) = strResponse(0).Substring(44, 4)
             Catch ex As ArgumentOutOfRangeException
                 Return
             End Try
         Else
             MainActivity.p3LED.Image = My.Resources.led_off
             MainActivity.p3Off.Checked = True
-            ' pumpRuntime10Mins(2) keeps "No Data" here; Val reads no digits from it and yields 0.
+            ' pumpRuntimeTenthHours(2) keeps "No Data" here; Val reads no digits from it and yields 0.
             pumpRuntimeHrs(2) = 0
-            pumpRuntime10Secs(2) = 0
+            pumpRuntimeTenthSecs(2) = 0
         End If
-        Dim lastIndex1 As Integer = strResponse(0).Length - 1
+        Dim lastIndex As Integer = strResponse(0).Length - 1
 
-        If (lastIndex1 > 0) Then
+        If (lastIndex > 0) Then
             ''''' update alarm relay indicator
-            If ((CInt(Val(strResponse(0).Substring(lastIndex1, 1)))) <> 0) Then
+            If Val(strResponse(0).Substring(lastIndex, 1)) <> 0 Then
                 alarmRelayStatus = True
                 MainActivity.almLED.Image = My.Resources.led_red
             Else
@@ -667,7 +663,7 @@ Public Class GetData
             totalHours(0) = (Val(pumpRuntimeHrs(0)))
             ' Example: hours "000123", digit "4" and tenths "1234" give 24 + 2 = 26 minutes and
             ' 1234 \ 10 Mod 60 = 3 seconds, shown as 123:26:03.
-            totalMinutes(0) = Val(pumpRuntime10Mins(0)) * 6 + Val(pumpRuntime10Secs(0)) \ 600
+            totalMinutes(0) = Val(pumpRuntimeTenthHours(0)) * 6 + Val(pumpRuntimeTenthSecs(0)) \ 600
             If totalMinutes(0) >= 60 Then
 
                 ' At most 9 * 6 + 9999 \ 600 = 70 minutes, so this carries one hour; the / result
@@ -677,7 +673,7 @@ Public Class GetData
 
             End If
             totalHours(1) = (Val(pumpRuntimeHrs(1)))
-            totalMinutes(1) = Val(pumpRuntime10Mins(1)) * 6 + Val(pumpRuntime10Secs(1)) \ 600
+            totalMinutes(1) = Val(pumpRuntimeTenthHours(1)) * 6 + Val(pumpRuntimeTenthSecs(1)) \ 600
             If totalMinutes(1) >= 60 Then
 
                 totalHours(1) += totalMinutes(1) / 60
@@ -685,7 +681,7 @@ Public Class GetData
 
             End If
             totalHours(2) = (Val(pumpRuntimeHrs(2)))
-            totalMinutes(2) = Val(pumpRuntime10Mins(2)) * 6 + Val(pumpRuntime10Secs(2)) \ 600
+            totalMinutes(2) = Val(pumpRuntimeTenthHours(2)) * 6 + Val(pumpRuntimeTenthSecs(2)) \ 600
             If totalMinutes(2) >= 60 Then
 
                 totalHours(2) += totalMinutes(2) / 60
@@ -693,9 +689,9 @@ Public Class GetData
 
             End If
 
-            totalSeconds(0) = Val(pumpRuntime10Secs(0)) \ 10 Mod 60
-            totalSeconds(1) = Val(pumpRuntime10Secs(1)) \ 10 Mod 60
-            totalSeconds(2) = Val(pumpRuntime10Secs(2)) \ 10 Mod 60
+            totalSeconds(0) = Val(pumpRuntimeTenthSecs(0)) \ 10 Mod 60
+            totalSeconds(1) = Val(pumpRuntimeTenthSecs(1)) \ 10 Mod 60
+            totalSeconds(2) = Val(pumpRuntimeTenthSecs(2)) \ 10 Mod 60
 
             pumpRunTime(0) = totalHours(0).ToString + ":" + totalMinutes(0).ToString().PadLeft(2, "0") + ":" + totalSeconds(0).ToString().PadLeft(2, "0")
             MainActivity.p1RunTimeLbl.Text = (pumpRunTime(0))
@@ -741,7 +737,7 @@ Public Class GetData
 
     Public Shared Sub getSetPoints()
         Dim sp() As String = New String() {"No Data", "No Data", "No Data", "No Data", "No Data", "No Data"}
-        Dim threadState As Boolean = False
+        Dim wasPolling As Boolean = False
         ' The update thread is stopped, and waited for, so its polling cannot use the port during
         ' this exchange. It is restarted below, whatever the reply, only if it was running.
         If My.Forms.m_MainActivity IsNot Nothing And MainActivity.updateThread IsNot Nothing Then
@@ -749,7 +745,7 @@ Public Class GetData
                 If MainActivity.updateThread.IsAlive Then
                     MainActivity.updateThreadStop.Set()
                     MainActivity.updateThread.Join()
-                    threadState = True
+                    wasPolling = True
                 End If
             Catch ex As NullReferenceException
                 Return
@@ -838,7 +834,7 @@ Public Class GetData
             MainActivity.sendSetPointsBtn.BackColor = MainActivity.BackColor
             MainActivity.sendSetPointsBtn.Enabled = False
         End If
-        If threadState Then
+        If wasPolling Then
             MainActivity.updateThreadStop = New ManualResetEvent(False)
             MainActivity.updateThread = New Thread(AddressOf MainActivity.updateSettings)
             MainActivity.updateThread.IsBackground = True
@@ -848,22 +844,22 @@ Public Class GetData
     End Sub
 
     Public Shared Sub getMiscSettings()
-        Dim feb As String
-        Dim web As String
-        Dim whb As String
+        Dim floatCorrection As String
+        Dim autoReset As String
+        Dim cfHOA As String
 
-        Dim twb As Integer
+        Dim alarmEnables As Integer
         strResponse(0) = writeComm("$i")
         If (strResponse(0).Length > 4) Then
             Try
-                feb = strResponse(0).Substring(0, 1)
-                web = strResponse(0).Substring(1, 1)
-                whb = strResponse(0).Substring(2, 1)
+                floatCorrection = strResponse(0).Substring(0, 1)
+                autoReset = strResponse(0).Substring(1, 1)
+                cfHOA = strResponse(0).Substring(2, 1)
 
                 ' The fifth character is a hex digit of alarm enables: bit 0 spare, 1 contact
                 ' fail, 2 seal fail, 3 over temperature. Example: "A" sets contact fail and over
                 ' temperature. The fourth character is not read.
-                twb = Convert.ToByte(strResponse(0).Substring(4, 1), 16)
+                alarmEnables = Convert.ToByte(strResponse(0).Substring(4, 1), 16)
             Catch ex As FormatException
 
                 Return
@@ -872,37 +868,37 @@ Public Class GetData
                 Return
             End Try
             ' Any positive digit turns the option on.
-            If Val(feb) > 0 Then
+            If Val(floatCorrection) > 0 Then
                 MainActivity.floatCorrectOn.Checked = True
             Else
                 MainActivity.floatCorrectOff.Checked = True
             End If
-            If Val(web) > 0 Then
+            If Val(autoReset) > 0 Then
                 MainActivity.autoResetOn.Checked = True
             Else
                 MainActivity.autoResetOff.Checked = True
             End If
-            If Val(whb) > 0 Then
+            If Val(cfHOA) > 0 Then
                 MainActivity.cfHOAOn.Checked = True
             Else
                 MainActivity.cfHOAOff.Checked = True
             End If
-            If (twb And &H1) <> 0 Then
+            If (alarmEnables And &H1) <> 0 Then
                 MainActivity.SpareEnable.Checked = True
             Else
                 MainActivity.SpareEnable.Checked = False
             End If
-            If (twb And &H2) <> 0 Then
+            If (alarmEnables And &H2) <> 0 Then
                 MainActivity.ContactFailEnable.Checked = True
             Else
                 MainActivity.ContactFailEnable.Checked = False
             End If
-            If (twb And &H4) <> 0 Then
+            If (alarmEnables And &H4) <> 0 Then
                 MainActivity.SealFailEnable.Checked = True
             Else
                 MainActivity.SealFailEnable.Checked = False
             End If
-            If (twb And &H8) <> 0 Then
+            If (alarmEnables And &H8) <> 0 Then
                 MainActivity.OverTempEnable.Checked = True
             Else
                 MainActivity.OverTempEnable.Checked = False
@@ -914,45 +910,35 @@ Public Class GetData
     Public Shared Sub getCycleLimits()
         ' Only E1218 controllers are sent "$x".
         If (MainActivity.specialController.Equals ("E1218")) Then
-            Dim Pump1Hrs, Pump2Hrs, Pump3Hrs As Integer
-            Dim secondsSetPoint As String = False
-            Pump1Hrs = 0
-            Pump2Hrs = 0
-            Pump3Hrs = 0
+            Dim pump1Seconds, pump2Seconds, pump3Seconds As Integer
+            Dim cycleStop As String = ""
+            pump1Seconds = 0
+            pump2Seconds = 0
+            pump3Seconds = 0
             strResponse(0) = writeComm("$x")
             If (strResponse(0).Length > 18) Then
                 Try
-                    ' Despite the names, these fields are seconds: 5025 is shown as 1 h 23 min 45
-                    ' s.
-                    Pump1Hrs = Val(strResponse(0).Substring(0, 6))
-                    Pump2Hrs = Val(strResponse(0).Substring(6, 6))
-                    Pump3Hrs = Val(strResponse(0).Substring(12, 6))
-                    secondsSetPoint = strResponse(0).Substring(18, 1)
+                    ' Each field is seconds: 5025 is shown as 1 h 23 min 45 s.
+                    pump1Seconds = Val(strResponse(0).Substring(0, 6))
+                    pump2Seconds = Val(strResponse(0).Substring(6, 6))
+                    pump3Seconds = Val(strResponse(0).Substring(12, 6))
+                    cycleStop = strResponse(0).Substring(18, 1)
                 Catch ex As FormatException
                     Return
                 Catch ex As ArgumentOutOfRangeException
                     Return
                 End Try
-                Dim pump1Limit As Integer = Pump1Hrs \ 3600
-                MainActivity.Pump1LimitHour.Text = (pump1Limit).ToString()
-                Dim pump2Limit As Integer = Pump2Hrs \ 3600
-                MainActivity.Pump2LimitHour.Text = (pump2Limit).ToString()
-                Dim pump3Limit As Integer = Pump3Hrs \ 3600
-                MainActivity.Pump3LimitHour.Text = (pump3Limit).ToString()
-                Dim pump1LimitMin As Integer = (Pump1Hrs Mod 3600) \ 60
-                MainActivity.Pump1LimitMinute.Text = (pump1LimitMin).ToString()
-                Dim pump2LimitMin As Integer = (Pump2Hrs Mod 3600) \ 60
-                MainActivity.Pump2LimitMinute.Text = (pump2LimitMin).ToString()
-                Dim pump3LimitMin As Integer = (Pump3Hrs Mod 3600) \ 60
-                MainActivity.Pump3LimitMinute.Text = (pump3LimitMin).ToString()
-                Dim pump1LimitSec As Integer = (Pump1Hrs Mod 60)
-                MainActivity.Pump1LimitSecond.Text = (pump1LimitSec).ToString()
-                Dim pump2LimitSec As Integer = (Pump2Hrs Mod 60)
-                MainActivity.Pump2LimitSecond.Text = (pump2LimitSec).ToString()
-                Dim pump3LimitSec As Integer = (Pump3Hrs Mod 60)
-                MainActivity.Pump3LimitSecond.Text = (pump3LimitSec).ToString()
+                MainActivity.Pump1LimitHour.Text = (pump1Seconds \ 3600).ToString()
+                MainActivity.Pump2LimitHour.Text = (pump2Seconds \ 3600).ToString()
+                MainActivity.Pump3LimitHour.Text = (pump3Seconds \ 3600).ToString()
+                MainActivity.Pump1LimitMinute.Text = ((pump1Seconds Mod 3600) \ 60).ToString()
+                MainActivity.Pump2LimitMinute.Text = ((pump2Seconds Mod 3600) \ 60).ToString()
+                MainActivity.Pump3LimitMinute.Text = ((pump3Seconds Mod 3600) \ 60).ToString()
+                MainActivity.Pump1LimitSecond.Text = (pump1Seconds Mod 60).ToString()
+                MainActivity.Pump2LimitSecond.Text = (pump2Seconds Mod 60).ToString()
+                MainActivity.Pump3LimitSecond.Text = (pump3Seconds Mod 60).ToString()
                 ' "0" selects entry 0; any other character selects entry 1.
-                If secondsSetPoint.Equals ("0") Then
+                If cycleStop.Equals ("0") Then
                     MainActivity.PumpCycleStop.SelectedIndex = 0
                 Else
                     MainActivity.PumpCycleStop.SelectedIndex = 1
@@ -1057,11 +1043,9 @@ Public Class GetData
     End Sub
 
     Public Shared Sub sendAlarmEnable(ByVal alm As Integer)
-        Dim sb As StringBuilder = New StringBuilder()
         Dim almStatus As String = "0"
         ' The enable mask is sent as uppercase hex with no padding: 10 becomes "$lA".
-        sb.Append(alm.ToString("X"))
-        strResponse(0) = writeComm("$l" + sb.ToString())
+        strResponse(0) = writeComm("$l" + alm.ToString("X"))
         Try
             almStatus = strResponse(0).Substring(2, 1)
         Catch ex As ArgumentOutOfRangeException

@@ -49,10 +49,10 @@ Public Class RulesTests
     End Sub
 
     <Fact>
-    Public Sub RunTimesAddTensOfMinutesAndTenthsOfSeconds()
+    Public Sub RunTimesAddTenthsOfHoursAndTenthsOfSeconds()
         Dim window = Ui.Connected(fresh:=True)
         Ui.ShowTab(window, window.RelayTab)
-        ' 000123 h, 4 tens of minutes, 1234 tenths; 000045 h, 0, 0300; and 000010 h, 9, 9999,
+        ' 000123 h, 4 tenths of an hour, 1234 tenths; 000045 h, 0, 0300; and 000010 h, 9, 9999,
         ' whose 70 minutes carry an hour.
         Ui.WaitFor(Function() window.p1RunTimeLbl.Text = "123:26:03" And window.p2RunTimeLbl.Text = "45:00:30" And window.p3RunTimeLbl.Text = "11:10:39")
     End Sub
