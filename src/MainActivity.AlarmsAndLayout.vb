@@ -143,25 +143,25 @@ Partial Public Class MainActivity
     Sub arrangeSetPoints()
         ' Slots are 30 px apart starting at y 20; each text box sits at x 70, 3 px above its
         ' label.
-        Dim index As Integer = pumpUpDownBox.SelectedIndex
+        Dim upDownIndex As Integer = pumpUpDownBox.SelectedIndex
 
-        Dim stopLoc = New System.Drawing.Point(10, 20)
-        Dim stopTextLoc = New System.Drawing.Point(70, 17)
+        Dim slot1Loc = New System.Drawing.Point(10, 20)
+        Dim slot1TextLoc = New System.Drawing.Point(70, 17)
 
-        Dim lead2Loc = New System.Drawing.Point(10, 50)
-        Dim lead2TextLoc = New System.Drawing.Point(70, 47)
+        Dim slot2Loc = New System.Drawing.Point(10, 50)
+        Dim slot2TextLoc = New System.Drawing.Point(70, 47)
 
-        Dim lead1Loc = New System.Drawing.Point(10, 80)
-        Dim lead1TextLoc = New System.Drawing.Point(70, 77)
+        Dim slot3Loc = New System.Drawing.Point(10, 80)
+        Dim slot3TextLoc = New System.Drawing.Point(70, 77)
 
-        Dim alarmLoc = New System.Drawing.Point(10, 110)
-        Dim alarmTextLoc = New System.Drawing.Point(70, 107)
+        Dim slot4Loc = New System.Drawing.Point(10, 110)
+        Dim slot4TextLoc = New System.Drawing.Point(70, 107)
 
-        Dim alarm2Loc = New System.Drawing.Point(10, 140)
-        Dim alarm2TextLoc = New System.Drawing.Point(70, 137)
+        Dim slot5Loc = New System.Drawing.Point(10, 140)
+        Dim slot5TextLoc = New System.Drawing.Point(70, 137)
 
-        Dim pump1AutoLoc = New System.Drawing.Point(10, 170)
-        Dim pump1AutoTextLoc = New System.Drawing.Point(70, 167)
+        Dim slot6Loc = New System.Drawing.Point(10, 170)
+        Dim slot6TextLoc = New System.Drawing.Point(70, 167)
 
         ' Visibility is reset to shown first so that a larger pump count brings back fields hidden
         ' earlier.
@@ -194,96 +194,96 @@ Partial Public Class MainActivity
             Alarm2.Visible = False
             Alarm2TextBox.Visible = False
         End If
-        'pump 1
-        If (index = 0) Then
+        'pump down
+        If (upDownIndex = 0) Then
             ' Index 0 order from the top: alarm, lag 2, lag 1, lead, stop, alarm 2.
-            lblAlarm.Location = stopLoc
-            alarmTextBox.Location = stopTextLoc
+            lblAlarm.Location = slot1Loc
+            alarmTextBox.Location = slot1TextLoc
 
-            lblLag2.Location = lead2Loc
-            lag2TextBox.Location = lead2TextLoc
+            lblLag2.Location = slot2Loc
+            lag2TextBox.Location = slot2TextLoc
 
-            lblLag1.Location = lead1Loc
-            lag1TextBox.Location = lead1TextLoc
+            lblLag1.Location = slot3Loc
+            lag1TextBox.Location = slot3TextLoc
 
-            lblLead.Location = alarmLoc
-            leadTextBox.Location = alarmTextLoc
+            lblLead.Location = slot4Loc
+            leadTextBox.Location = slot4TextLoc
 
-            lblStop.Location = alarm2Loc
-            stopTextBox.Location = alarm2TextLoc
+            lblStop.Location = slot5Loc
+            stopTextBox.Location = slot5TextLoc
 
-            Alarm2.Location = pump1AutoLoc
-            Alarm2TextBox.Location = pump1AutoTextLoc
+            Alarm2.Location = slot6Loc
+            Alarm2TextBox.Location = slot6TextLoc
             ' Each missing pump removes a lag field, so the fields below it move up one slot.
             If (numOfPumps < 3) Then
-                lblLag1.Location = lead2Loc
-                lag1TextBox.Location = lead2TextLoc
+                lblLag1.Location = slot2Loc
+                lag1TextBox.Location = slot2TextLoc
 
-                lblLead.Location = lead1Loc
-                leadTextBox.Location = lead1TextLoc
+                lblLead.Location = slot3Loc
+                leadTextBox.Location = slot3TextLoc
 
-                lblStop.Location = alarmLoc
-                stopTextBox.Location = alarmTextLoc
+                lblStop.Location = slot4Loc
+                stopTextBox.Location = slot4TextLoc
 
-                Alarm2.Location = alarm2Loc
-                Alarm2TextBox.Location = alarm2TextLoc
+                Alarm2.Location = slot5Loc
+                Alarm2TextBox.Location = slot5TextLoc
                 If (numOfPumps < 2) Then
-                    lblLead.Location = lead2Loc
-                    leadTextBox.Location = lead2TextLoc
+                    lblLead.Location = slot2Loc
+                    leadTextBox.Location = slot2TextLoc
 
-                    lblStop.Location = lead1Loc
-                    stopTextBox.Location = lead1TextLoc
+                    lblStop.Location = slot3Loc
+                    stopTextBox.Location = slot3TextLoc
 
-                    Alarm2.Location = alarmLoc
-                    Alarm2TextBox.Location = alarmTextLoc
+                    Alarm2.Location = slot4Loc
+                    Alarm2TextBox.Location = slot4TextLoc
                 End If
             End If
-        Else 'The rest of the pumps
+        Else 'pump up
             ' Other indexes, from the top: stop, lead, lag 1, lag 2, alarm; alarm moves up as lag
             ' fields drop out.
-            lblStop.Location = stopLoc
-            stopTextBox.Location = stopTextLoc
+            lblStop.Location = slot1Loc
+            stopTextBox.Location = slot1TextLoc
 
-            lblLead.Location = lead2Loc
-            leadTextBox.Location = lead2TextLoc
+            lblLead.Location = slot2Loc
+            leadTextBox.Location = slot2TextLoc
 
-            lblLag1.Location = lead1Loc
-            lag1TextBox.Location = lead1TextLoc
+            lblLag1.Location = slot3Loc
+            lag1TextBox.Location = slot3TextLoc
 
-            lblLag2.Location = alarmLoc
-            lag2TextBox.Location = alarmTextLoc
+            lblLag2.Location = slot4Loc
+            lag2TextBox.Location = slot4TextLoc
 
-            lblAlarm.Location = alarm2Loc
-            alarmTextBox.Location = alarm2TextLoc
+            lblAlarm.Location = slot5Loc
+            alarmTextBox.Location = slot5TextLoc
             If (numOfPumps < 3) Then
-                lblAlarm.Location = alarmLoc
-                alarmTextBox.Location = alarmTextLoc
+                lblAlarm.Location = slot4Loc
+                alarmTextBox.Location = slot4TextLoc
                 If (numOfPumps < 2) Then
-                    lblAlarm.Location = lead1Loc
-                    alarmTextBox.Location = lead1TextLoc
+                    lblAlarm.Location = slot3Loc
+                    alarmTextBox.Location = slot3TextLoc
                 End If
             End If
 
             If (specialController.Equals("E1218")) Then
                 ' For E1218, alarm 2 takes the top slot and every other field moves down one.
-                Alarm2.Location = stopLoc
-                Alarm2TextBox.Location = stopTextLoc
-                lblStop.Location = lead2Loc
-                stopTextBox.Location = lead2TextLoc
-                lblLead.Location = lead1Loc
-                leadTextBox.Location = lead1TextLoc
-                lblLag1.Location = alarmLoc
-                lag1TextBox.Location = alarmTextLoc
-                lblLag2.Location = alarm2Loc
-                lag2TextBox.Location = alarm2TextLoc
-                lblAlarm.Location = pump1AutoLoc
-                alarmTextBox.Location = pump1AutoTextLoc
+                Alarm2.Location = slot1Loc
+                Alarm2TextBox.Location = slot1TextLoc
+                lblStop.Location = slot2Loc
+                stopTextBox.Location = slot2TextLoc
+                lblLead.Location = slot3Loc
+                leadTextBox.Location = slot3TextLoc
+                lblLag1.Location = slot4Loc
+                lag1TextBox.Location = slot4TextLoc
+                lblLag2.Location = slot5Loc
+                lag2TextBox.Location = slot5TextLoc
+                lblAlarm.Location = slot6Loc
+                alarmTextBox.Location = slot6TextLoc
                 If (numOfPumps < 3) Then
-                    lblAlarm.Location = alarm2Loc
-                    alarmTextBox.Location = alarm2TextLoc
+                    lblAlarm.Location = slot5Loc
+                    alarmTextBox.Location = slot5TextLoc
                     If (numOfPumps < 2) Then
-                        lblAlarm.Location = alarmLoc
-                        alarmTextBox.Location = alarmTextLoc
+                        lblAlarm.Location = slot4Loc
+                        alarmTextBox.Location = slot4TextLoc
                     End If
                 End If
             End If
@@ -291,22 +291,22 @@ Partial Public Class MainActivity
     End Sub
 
     Private Sub sendAlmEnables() Handles SendAlarmEnables.Click
-        Dim val As Integer = 0
+        Dim enables As Integer = 0
         If (SealFailEnable.Checked = True) Then
             ' Weights: seal fail 4, over temp 8, contact fail 2, spare 1; e.g. seal fail plus
             ' spare sends 5.
-            val += 4
+            enables += 4
         End If
         If (OverTempEnable.Checked = True) Then
-            val += 8
+            enables += 8
         End If
         If (ContactFailEnable.Checked = True) Then
-            val += 2
+            enables += 2
         End If
         If (SpareEnable.Checked = True) Then
-            val += 1
+            enables += 1
         End If
-        GetData.sendAlarmEnable(val)
+        GetData.sendAlarmEnable(enables)
         SendAlarmEnables.Enabled = False
 
         pumpAlmLabel.ForeColor = Color.Black

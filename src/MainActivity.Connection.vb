@@ -165,7 +165,6 @@ Partial Public Class MainActivity
     End Sub
 
     Public Sub GetCommPorts()
-        Dim splitBoth As Object = "."
         ' Starts as five empty entries, so if no device matches, ports(0) is Nothing and the empty
         ' check below reports the controller as not found.
         Dim ports As Array = New Array(4) {}
@@ -178,7 +177,7 @@ Partial Public Class MainActivity
                 ToolStrip_SetTimeDate.Enabled = False
 
                 ' "." names the local machine in the WMI moniker.
-                objWMIService = GetObject("winmgmts:\\" & splitBoth & "\root\cimv2")
+                objWMIService = GetObject("winmgmts:\\.\root\cimv2")
                 colItems = objWMIService.ExecQuery("Select * from Win32_PnPEntity")
             Catch ex As InvalidOperationException
                 Trace.TraceError("Operation Exception: " & ex.Message.ToString)

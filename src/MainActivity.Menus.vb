@@ -296,7 +296,7 @@ Partial Public Class MainActivity
     End Sub
 
 
-    Private Sub ExitToolsStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
         Me.Close()
     End Sub
 
@@ -592,21 +592,21 @@ Partial Public Class MainActivity
     End Sub
 
     Private Sub InRangeSend() Handles sndInRngBtn.Click
-        Dim nearZero As Integer
-        Dim nearRange As Integer
+        Dim zeroValue As Integer
+        Dim rangeValue As Integer
         Dim tempString As String
 
         ' Values are sent in tenths, four digits each. Zero "4" and range "20" give "$n00400200".
         ' Val returns a Double, which is rounded when stored in the Integer.
-        nearZero = (Val(aInZeroBox.Text) * 10)
-        nearRange = (Val(aInRangeBox.Text) * 10)
+        zeroValue = (Val(aInZeroBox.Text) * 10)
+        rangeValue = (Val(aInRangeBox.Text) * 10)
         ' On an E1218 in FT+IN, a feet'inches" entry is sent in inches, as SetPointSend sends it.
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 Then
-            If aInZeroBox.Text.Contains("'") And aInZeroBox.Text.Contains("""") Then nearZero = FeetAndInches(aInZeroBox.Text)
-            If aInRangeBox.Text.Contains("'") And aInRangeBox.Text.Contains("""") Then nearRange = FeetAndInches(aInRangeBox.Text)
+            If aInZeroBox.Text.Contains("'") And aInZeroBox.Text.Contains("""") Then zeroValue = FeetAndInches(aInZeroBox.Text)
+            If aInRangeBox.Text.Contains("'") And aInRangeBox.Text.Contains("""") Then rangeValue = FeetAndInches(aInRangeBox.Text)
         End If
 
-        tempString = "$n" & nearZero.ToString.PadLeft(4, "0") & nearRange.ToString.PadLeft(4, "0")
+        tempString = "$n" & zeroValue.ToString.PadLeft(4, "0") & rangeValue.ToString.PadLeft(4, "0")
         updatingInfo = True
         strResponse(0) = writeComm(tempString)
         ' "$n2" is the only reply taken as success. The button and text colours are reset even
@@ -626,8 +626,8 @@ Partial Public Class MainActivity
     ''' SetPointSend splits it: 5'3" gives 63.
     ''' </summary>
     Private Function FeetAndInches(ByVal entry As String) As Integer
-        Dim inches As Integer = entry.IndexOf("'")
-        Return Val(entry.Substring(0, inches)) * 12 + Val(entry.Substring(inches + 1, entry.IndexOf("""") - (inches + 1)))
+        Dim posQuote As Integer = entry.IndexOf("'")
+        Return Val(entry.Substring(0, posQuote)) * 12 + Val(entry.Substring(posQuote + 1, entry.IndexOf("""") - (posQuote + 1)))
     End Function
 
 End Class

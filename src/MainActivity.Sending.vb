@@ -13,19 +13,19 @@ Partial Public Class MainActivity
     Private Sub SetPointSend() Handles sendSetPointsBtn.Click
         Dim setPoints(5) As Integer
         Dim sendstr As String
-        Dim inches As Integer, feet As Integer, first As Integer, second As Integer
+        Dim posQuote As Integer, feet As Integer, inches As Integer, inchLength As Integer
 
 
         'In inches
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 And Alarm2TextBox.Text.Contains("'") And Alarm2TextBox.Text.Contains("""") Then
             ' Feet-inches entry is split at the apostrophe and the double quote. For example, 5'3"
             ' gives 5 * 12 + 3 = 63 inches. Val turns any non-numeric part into 0.
-            inches = Alarm2TextBox.Text.IndexOf("'")
-            feet = Val(Alarm2TextBox.Text.Substring(0, inches))
-            second = (Alarm2TextBox.Text.IndexOf("""") - (inches + 1))
-            first = Val(Alarm2TextBox.Text.Substring(inches + 1, second))
+            posQuote = Alarm2TextBox.Text.IndexOf("'")
+            feet = Val(Alarm2TextBox.Text.Substring(0, posQuote))
+            inchLength = (Alarm2TextBox.Text.IndexOf("""") - (posQuote + 1))
+            inches = Val(Alarm2TextBox.Text.Substring(posQuote + 1, inchLength))
 
-            setPoints(0) = feet * 12 + first
+            setPoints(0) = feet * 12 + inches
         Else
             setPoints(0) = Val(Alarm2TextBox.Text) * 10
         End If
@@ -34,12 +34,12 @@ Partial Public Class MainActivity
 
         'Stop
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 And stopTextBox.Text.Contains("'") And stopTextBox.Text.Contains("""") Then
-            inches = stopTextBox.Text.IndexOf("'")
-            feet = Val(stopTextBox.Text.Substring(0, inches))
-            second = (stopTextBox.Text.IndexOf("""") - (inches + 1))
-            first = Val(stopTextBox.Text.Substring(inches + 1, second))
+            posQuote = stopTextBox.Text.IndexOf("'")
+            feet = Val(stopTextBox.Text.Substring(0, posQuote))
+            inchLength = (stopTextBox.Text.IndexOf("""") - (posQuote + 1))
+            inches = Val(stopTextBox.Text.Substring(posQuote + 1, inchLength))
 
-            setPoints(1) = feet * 12 + first
+            setPoints(1) = feet * 12 + inches
         Else
             ' Decimal entry is sent in tenths. For example, 12.5 is sent as 125.
             setPoints(slot) = Val(stopTextBox.Text) * 10
@@ -47,48 +47,48 @@ Partial Public Class MainActivity
 
         'Lead
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 And leadTextBox.Text.Contains("'") And leadTextBox.Text.Contains("""") Then
-            inches = leadTextBox.Text.IndexOf("'")
-            feet = Val(leadTextBox.Text.Substring(0, inches))
-            second = (leadTextBox.Text.IndexOf("""") - (inches + 1))
-            first = Val(leadTextBox.Text.Substring(inches + 1, second))
+            posQuote = leadTextBox.Text.IndexOf("'")
+            feet = Val(leadTextBox.Text.Substring(0, posQuote))
+            inchLength = (leadTextBox.Text.IndexOf("""") - (posQuote + 1))
+            inches = Val(leadTextBox.Text.Substring(posQuote + 1, inchLength))
 
-            setPoints(2) = feet * 12 + first
+            setPoints(2) = feet * 12 + inches
         Else
             setPoints(1 + slot) = Val(leadTextBox.Text) * 10
         End If
 
         'Lag 1
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 And lag1TextBox.Text.Contains("'") And lag1TextBox.Text.Contains("""") Then
-            inches = lag1TextBox.Text.IndexOf("'")
-            feet = Val(lag1TextBox.Text.Substring(0, inches))
-            second = (lag1TextBox.Text.IndexOf("""") - (inches + 1))
-            first = Val(lag1TextBox.Text.Substring(inches + 1, second))
+            posQuote = lag1TextBox.Text.IndexOf("'")
+            feet = Val(lag1TextBox.Text.Substring(0, posQuote))
+            inchLength = (lag1TextBox.Text.IndexOf("""") - (posQuote + 1))
+            inches = Val(lag1TextBox.Text.Substring(posQuote + 1, inchLength))
 
-            setPoints(3) = feet * 12 + first
+            setPoints(3) = feet * 12 + inches
         Else
             setPoints(2 + slot) = Val(lag1TextBox.Text) * 10
         End If
 
         'Lag 2
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 And lag2TextBox.Text.Contains("'") And lag2TextBox.Text.Contains("""") Then
-            inches = lag2TextBox.Text.IndexOf("'")
-            feet = Val(lag2TextBox.Text.Substring(0, inches))
-            second = (lag2TextBox.Text.IndexOf("""") - (inches + 1))
-            first = Val(lag2TextBox.Text.Substring(inches + 1, second))
+            posQuote = lag2TextBox.Text.IndexOf("'")
+            feet = Val(lag2TextBox.Text.Substring(0, posQuote))
+            inchLength = (lag2TextBox.Text.IndexOf("""") - (posQuote + 1))
+            inches = Val(lag2TextBox.Text.Substring(posQuote + 1, inchLength))
 
-            setPoints(4) = feet * 12 + first
+            setPoints(4) = feet * 12 + inches
         Else
             setPoints(3 + slot) = Val(lag2TextBox.Text) * 10
         End If
 
         'Alarm
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 And alarmTextBox.Text.Contains("'") And alarmTextBox.Text.Contains("""") Then
-            inches = alarmTextBox.Text.IndexOf("'")
-            feet = Val(alarmTextBox.Text.Substring(0, inches))
-            second = (alarmTextBox.Text.IndexOf("""") - (inches + 1))
-            first = Val(alarmTextBox.Text.Substring(inches + 1, second))
+            posQuote = alarmTextBox.Text.IndexOf("'")
+            feet = Val(alarmTextBox.Text.Substring(0, posQuote))
+            inchLength = (alarmTextBox.Text.IndexOf("""") - (posQuote + 1))
+            inches = Val(alarmTextBox.Text.Substring(posQuote + 1, inchLength))
 
-            setPoints(5) = feet * 12 + first
+            setPoints(5) = feet * 12 + inches
         Else
             setPoints(4 + slot) = Val(alarmTextBox.Text) * 10
         End If
@@ -366,7 +366,7 @@ Partial Public Class MainActivity
 
     Private Sub getLogs() Handles refreshLogsbtn.Click
         Dim tempStr As String
-        Dim errStr As String
+        Dim countStr As String
         Dim i
         Dim alarmType As Double
         Dim ArgEx As ArgumentOutOfRangeException
@@ -377,12 +377,12 @@ Partial Public Class MainActivity
         Try
             ' Characters 2-4 of the "$v" reply hold the number of log entries. A shorter reply
             ' ends the refresh without touching the display.
-            errStr = strResponse(0).Substring(2, 3)
+            countStr = strResponse(0).Substring(2, 3)
         Catch ArgEx
             Return
         End Try
 
-        totalLogs = Val(errStr)
+        totalLogs = Val(countStr)
         If (totalLogs > 0) Then
             ' Each "!v" request returns the next entry, which is stored in strResponse(1) through
             ' strResponse(totalLogs). strResponse must therefore have room for totalLogs + 1

@@ -5,11 +5,11 @@ Imports System.IO.Ports
 Partial Public Class MainActivity
     Inherits System.Windows.Forms.Form
 
-    Private Sub resetPump1RunTime(sender As Object, e As EventArgs) Handles rstRunTime1.Click, rstRunTime2.Click, rstRunTime3.Click
+    Private Sub resetPumpRunTime(sender As Object, e As EventArgs) Handles rstRunTime1.Click, rstRunTime2.Click, rstRunTime3.Click
         Dim btnHit As String
         ' sender is late-bound here. With Option Compare Text, the Case matches below ignore
         ' letter case.
-        btnHit = CStr(sender.Name)
+        btnHit = sender.Name
         If ConnectedFlag = True Then
             ' This is set while the reset is sent so that change handlers do not send anything. It
             ' is cleared afterwards even when no controller is connected.
@@ -59,7 +59,7 @@ Partial Public Class MainActivity
     Private Sub ChangeOutputRange() Handles ToolStripMenu_OutRange.Click
         Dim low As Integer = 0
         Dim high As Integer = 0
-        Dim tempNum As Integer = 0
+        Dim feet As Integer = 0
 
         Dim outRngH As String
         Dim outRngL As String
@@ -69,20 +69,20 @@ Partial Public Class MainActivity
         ' or fewer leaves both at 0.
         strResponse(0) = writeComm("$o")
         If strResponse(0).Length > 8 Then
-            low = CInt(Val(strResponse(0).Substring(2, 4)))
-            high = CInt(Val(strResponse(0).Substring(6, 4)))
+            low = Val(strResponse(0).Substring(2, 4))
+            high = Val(strResponse(0).Substring(6, 4))
         End If
 
 
         If specialController.Equals("E1218") And unitsBox.SelectedIndex = 5 Then
             ' Here the raw value is treated as inches and split into feet and inches. For example,
             ' 370 gives 30 and 10, shown as 30'10".
-            tempNum = high \ 12
-            Dim tempNum2 As Integer = high Mod 12
-            outRngH = tempNum.ToString.PadLeft(2, "0") + "'" + tempNum2.ToString.PadLeft(2, "0") + Chr(34)
-            tempNum = low \ 12
-            tempNum2 = low Mod 12
-            outRngL = tempNum.ToString.PadLeft(2, "0") + "'" + tempNum2.ToString.PadLeft(2, "0") + Chr(34)
+            feet = high \ 12
+            Dim inches As Integer = high Mod 12
+            outRngH = feet.ToString.PadLeft(2, "0") + "'" + inches.ToString.PadLeft(2, "0") + Chr(34)
+            feet = low \ 12
+            inches = low Mod 12
+            outRngL = feet.ToString.PadLeft(2, "0") + "'" + inches.ToString.PadLeft(2, "0") + Chr(34)
             OutputRange.highOutRange.Text = outRngH
             OutputRange.lowOutRange.Text = outRngL
             ' The window is made taller to fit the feet-and-inch warning, and set back to 158 when
@@ -192,21 +192,21 @@ Partial Public Class MainActivity
 
     Private Sub readSettingsFile(ByVal file As String)
         Dim lines As String()
-        Dim var As String()
-        Dim varIndex2 As Integer
-        Dim varIndex1 As Integer = 0
+        Dim fields As String()
+        Dim column As Integer
+        Dim row As Integer = 0
 
         lines = System.IO.File.ReadAllLines(file)
         ' The header line fills settings row 0, so data starts at row 1, matching the save order.
         ' A blank line splits to one empty field and still takes a row, which keeps later rows in
         ' place.
         For Each lineOfText As String In lines
-            var = lineOfText.Split(separator)
+            fields = lineOfText.Split(separator)
             Try
-                For varIndex2 = 0 To var.Length - 1
-                    settings(varIndex1, varIndex2) = var(varIndex2)
+                For column = 0 To fields.Length - 1
+                    settings(row, column) = fields(column)
                 Next
-                varIndex1 += 1
+                row += 1
             Catch e As IndexOutOfRangeException
                 Trace.TraceError("index out of range loading file: " + e.Message.ToString)
             End Try

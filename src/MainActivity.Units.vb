@@ -7,13 +7,13 @@ Partial Public Class MainActivity
     ''' The eight level boxes are converted only when the unit index crosses into or out of 5
     ''' (FT+IN). Moving between 0 and 4 keeps the numbers and only changes the labels.
     ''' </summary>
-    Private Sub UpdateUnits(ByVal num As Object)
+    Private Sub UpdateUnits(ByVal unitsIndex As Object)
 
         Dim ft As Integer
         Dim inches As Integer
         Dim temp As Integer
 
-        If num = 5 And Not prevUnitsIndex = 5 Then
+        If unitsIndex = 5 And Not prevUnitsIndex = 5 Then
 
             ' The decimal value is read as total inches, scaled to tenths. For example, 30.5 gives
             ' 305, written as 2'06", and the tenth is dropped. Text that Val cannot read becomes
@@ -58,17 +58,17 @@ Partial Public Class MainActivity
             ft = temp \ 120
             alarmTextBox.Text = ft.ToString().PadLeft(1, "0"c) & "'" & inches.ToString().PadLeft(2, "0"c) & Chr(34)
 
-        ElseIf prevUnitsIndex = 5 And Not num = 5 Then
+        ElseIf prevUnitsIndex = 5 And Not unitsIndex = 5 Then
 
             ' A box that holds a ' and a ", as the branch above writes them, is converted; one
             ' without them, such as a plain number typed in, stays as it is.
             Dim posQuote As Integer
+            Dim inchLength As Integer
             If aInZeroBox.Text.Contains("'") And aInZeroBox.Text.Contains(Chr(34)) Then
                 posQuote = aInZeroBox.Text.IndexOf("'"c)
                 ft = aInZeroBox.Text.Substring(0, posQuote)
-                ' Here inches holds the length of the inch digits, not an inch value.
-                inches = aInZeroBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = aInZeroBox.Text.Substring(posQuote + 1, inches)
+                inchLength = aInZeroBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = aInZeroBox.Text.Substring(posQuote + 1, inchLength)
                 ' The result is whole inches; for example, 2'06" gives 2 * 12 + 6 = 30.
                 temp = ft * 12 + temp
                 aInZeroBox.Text = temp.ToString
@@ -77,8 +77,8 @@ Partial Public Class MainActivity
             If aInRangeBox.Text.Contains("'") And aInRangeBox.Text.Contains(Chr(34)) Then
                 posQuote = aInRangeBox.Text.IndexOf("'"c)
                 ft = aInRangeBox.Text.Substring(0, posQuote)
-                inches = aInRangeBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = aInRangeBox.Text.Substring(posQuote + 1, inches)
+                inchLength = aInRangeBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = aInRangeBox.Text.Substring(posQuote + 1, inchLength)
                 temp = ft * 12 + temp
                 aInRangeBox.Text = temp.ToString
             End If
@@ -86,8 +86,8 @@ Partial Public Class MainActivity
             If Alarm2TextBox.Text.Contains("'") And Alarm2TextBox.Text.Contains(Chr(34)) Then
                 posQuote = Alarm2TextBox.Text.IndexOf("'"c)
                 ft = Alarm2TextBox.Text.Substring(0, posQuote)
-                inches = Alarm2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = Alarm2TextBox.Text.Substring(posQuote + 1, inches)
+                inchLength = Alarm2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = Alarm2TextBox.Text.Substring(posQuote + 1, inchLength)
                 temp = ft * 12 + temp
                 Alarm2TextBox.Text = temp.ToString
             End If
@@ -96,8 +96,8 @@ Partial Public Class MainActivity
             If stopTextBox.Text.Contains("'") And stopTextBox.Text.Contains(Chr(34)) Then
                 posQuote = stopTextBox.Text.IndexOf("'"c)
                 ft = stopTextBox.Text.Substring(0, posQuote)
-                inches = stopTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = stopTextBox.Text.Substring(posQuote + 1, inches)
+                inchLength = stopTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = stopTextBox.Text.Substring(posQuote + 1, inchLength)
                 temp = ft * 12 + temp
                 stopTextBox.Text = temp.ToString
             End If
@@ -105,8 +105,8 @@ Partial Public Class MainActivity
             If leadTextBox.Text.Contains("'") And leadTextBox.Text.Contains(Chr(34)) Then
                 posQuote = leadTextBox.Text.IndexOf("'"c)
                 ft = leadTextBox.Text.Substring(0, posQuote)
-                inches = leadTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = leadTextBox.Text.Substring(posQuote + 1, inches)
+                inchLength = leadTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = leadTextBox.Text.Substring(posQuote + 1, inchLength)
                 temp = ft * 12 + temp
                 leadTextBox.Text = temp.ToString
             End If
@@ -114,8 +114,8 @@ Partial Public Class MainActivity
             If lag1TextBox.Text.Contains("'") And lag1TextBox.Text.Contains(Chr(34)) Then
                 posQuote = lag1TextBox.Text.IndexOf("'"c)
                 ft = lag1TextBox.Text.Substring(0, posQuote)
-                inches = lag1TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = lag1TextBox.Text.Substring(posQuote + 1, inches)
+                inchLength = lag1TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = lag1TextBox.Text.Substring(posQuote + 1, inchLength)
                 temp = ft * 12 + temp
                 lag1TextBox.Text = temp.ToString
             End If
@@ -123,8 +123,8 @@ Partial Public Class MainActivity
             If lag2TextBox.Text.Contains("'") And lag2TextBox.Text.Contains(Chr(34)) Then
                 posQuote = lag2TextBox.Text.IndexOf("'"c)
                 ft = lag2TextBox.Text.Substring(0, posQuote)
-                inches = lag2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = lag2TextBox.Text.Substring(posQuote + 1, inches)
+                inchLength = lag2TextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = lag2TextBox.Text.Substring(posQuote + 1, inchLength)
                 temp = ft * 12 + temp
                 lag2TextBox.Text = temp.ToString
             End If
@@ -132,8 +132,8 @@ Partial Public Class MainActivity
             If alarmTextBox.Text.Contains("'") And alarmTextBox.Text.Contains(Chr(34)) Then
                 posQuote = alarmTextBox.Text.IndexOf("'"c)
                 ft = alarmTextBox.Text.Substring(0, posQuote)
-                inches = alarmTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
-                temp = alarmTextBox.Text.Substring(posQuote + 1, inches)
+                inchLength = alarmTextBox.Text.IndexOf(Chr(34)) - (posQuote + 1)
+                temp = alarmTextBox.Text.Substring(posQuote + 1, inchLength)
                 temp = ft * 12 + temp
                 alarmTextBox.Text = temp.ToString
             End If
@@ -142,7 +142,7 @@ Partial Public Class MainActivity
 
         ' Only the two analog input unit labels change. An index outside 0 to 5 leaves them as
         ' they were.
-        Select Case num
+        Select Case unitsIndex
             Case 0
                 lblAinRangeUnit.Text = "FT"
                 lblAinZeroUnit.Text = "FT"
@@ -170,7 +170,7 @@ Partial Public Class MainActivity
 
         ' This is recorded after converting, because the next call compares against it to choose
         ' the direction.
-        prevUnitsIndex = num
+        prevUnitsIndex = unitsIndex
 
     End Sub
 
