@@ -15,73 +15,73 @@ Public Class AlarmEnable
         Dim try_no_float As Boolean = False
         ' One mask per pump, indexes 0 to 2, all starting at zero. The bit order differs from the
         ' list order: Seal Fail uses bit 2, Over Temp 3, Contact Fail 1, Spare 0.
-        Dim alm_maskA1 As Integer() = New Integer(2) {}
+        Dim almMasks As Integer() = New Integer(2) {}
         If Pump1Alarms.GetItemChecked(0) = True Then
-            alm_maskA1(0) = MainActivity.SetBit(alm_maskA1(0), 2)
+            almMasks(0) = MainActivity.SetBit(almMasks(0), 2)
         Else
-            alm_maskA1(0) = MainActivity.ClearBit(alm_maskA1(0), 2)
+            almMasks(0) = MainActivity.ClearBit(almMasks(0), 2)
         End If
         If Pump1Alarms.GetItemChecked(1) = True Then
-            alm_maskA1(0) = MainActivity.SetBit(alm_maskA1(0), 3)
+            almMasks(0) = MainActivity.SetBit(almMasks(0), 3)
         Else
-            alm_maskA1(0) = MainActivity.ClearBit(alm_maskA1(0), 3)
+            almMasks(0) = MainActivity.ClearBit(almMasks(0), 3)
         End If
         If Pump1Alarms.GetItemChecked(2) = True Then
-            alm_maskA1(0) = MainActivity.SetBit(alm_maskA1(0), 1)
+            almMasks(0) = MainActivity.SetBit(almMasks(0), 1)
         Else
-            alm_maskA1(0) = MainActivity.ClearBit(alm_maskA1(0), 1)
+            almMasks(0) = MainActivity.ClearBit(almMasks(0), 1)
         End If
         If Pump1Alarms.GetItemChecked(3) = True Then
-            alm_maskA1(0) = MainActivity.SetBit(alm_maskA1(0), 0)
+            almMasks(0) = MainActivity.SetBit(almMasks(0), 0)
         Else
-            alm_maskA1(0) = MainActivity.ClearBit(alm_maskA1(0), 0)
+            almMasks(0) = MainActivity.ClearBit(almMasks(0), 0)
         End If
 
         If Pump2Alarms.GetItemChecked(0) = True Then
-            alm_maskA1(1) = MainActivity.SetBit(alm_maskA1(1), 2)
+            almMasks(1) = MainActivity.SetBit(almMasks(1), 2)
         Else
-            alm_maskA1(1) = MainActivity.ClearBit(alm_maskA1(1), 2)
+            almMasks(1) = MainActivity.ClearBit(almMasks(1), 2)
         End If
         If Pump2Alarms.GetItemChecked(1) = True Then
-            alm_maskA1(1) = MainActivity.SetBit(alm_maskA1(1), 3)
+            almMasks(1) = MainActivity.SetBit(almMasks(1), 3)
         Else
-            alm_maskA1(1) = MainActivity.ClearBit(alm_maskA1(1), 3)
+            almMasks(1) = MainActivity.ClearBit(almMasks(1), 3)
         End If
         If Pump2Alarms.GetItemChecked(2) = True Then
-            alm_maskA1(1) = MainActivity.SetBit(alm_maskA1(1), 1)
+            almMasks(1) = MainActivity.SetBit(almMasks(1), 1)
         Else
-            alm_maskA1(1) = MainActivity.ClearBit(alm_maskA1(1), 1)
+            almMasks(1) = MainActivity.ClearBit(almMasks(1), 1)
         End If
         If Pump2Alarms.GetItemChecked(3) = True Then
-            alm_maskA1(1) = MainActivity.SetBit(alm_maskA1(1), 0)
+            almMasks(1) = MainActivity.SetBit(almMasks(1), 0)
         Else
-            alm_maskA1(1) = MainActivity.ClearBit(alm_maskA1(1), 0)
+            almMasks(1) = MainActivity.ClearBit(almMasks(1), 0)
         End If
 
         ' Any ticked pump 3 input triggers the float mode question below.
         If Pump3Alarms.GetItemChecked(0) = True Then
-            alm_maskA1(2) = MainActivity.SetBit(alm_maskA1(2), 2)
+            almMasks(2) = MainActivity.SetBit(almMasks(2), 2)
             try_no_float = True
         Else
-            alm_maskA1(2) = MainActivity.ClearBit(alm_maskA1(2), 2)
+            almMasks(2) = MainActivity.ClearBit(almMasks(2), 2)
         End If
         If Pump3Alarms.GetItemChecked(1) = True Then
-            alm_maskA1(2) = MainActivity.SetBit(alm_maskA1(2), 3)
+            almMasks(2) = MainActivity.SetBit(almMasks(2), 3)
             try_no_float = True
         Else
-            alm_maskA1(2) = MainActivity.ClearBit(alm_maskA1(2), 3)
+            almMasks(2) = MainActivity.ClearBit(almMasks(2), 3)
         End If
         If Pump3Alarms.GetItemChecked(2) = True Then
-            alm_maskA1(2) = MainActivity.SetBit(alm_maskA1(2), 1)
+            almMasks(2) = MainActivity.SetBit(almMasks(2), 1)
             try_no_float = True
         Else
-            alm_maskA1(2) = MainActivity.ClearBit(alm_maskA1(2), 1)
+            almMasks(2) = MainActivity.ClearBit(almMasks(2), 1)
         End If
         If Pump3Alarms.GetItemChecked(3) = True Then
-            alm_maskA1(2) = MainActivity.SetBit(alm_maskA1(2), 0)
+            almMasks(2) = MainActivity.SetBit(almMasks(2), 0)
             try_no_float = True
         Else
-            alm_maskA1(2) = MainActivity.ClearBit(alm_maskA1(2), 0)
+            almMasks(2) = MainActivity.ClearBit(almMasks(2), 0)
         End If
         ' if any pump 3 input is selected, ask whether to continue without floats mode.
         If try_no_float = True Then
@@ -94,7 +94,7 @@ Public Class AlarmEnable
 
             ' Each mask is padded to three digits, so masks 5, 12 and 0 give "n005012000" and a
             ' carriage return.
-            Dim raw_cmd As Object = "n" & alm_maskA1(0).ToString.PadLeft(3, "0") & alm_maskA1(1).ToString.PadLeft(3, "0") & alm_maskA1(2).ToString.PadLeft(3, "0") & vbCr
+            Dim raw_cmd As Object = "n" & almMasks(0).ToString.PadLeft(3, "0") & almMasks(1).ToString.PadLeft(3, "0") & almMasks(2).ToString.PadLeft(3, "0") & vbCr
         MainActivity.write2Controller_noResponse(raw_cmd)
         If try_no_float = True Then
             MainActivity.ModeBox.SelectedIndex = 1

@@ -8,7 +8,7 @@ Public Class BootLoader
     Public myRedBrush As Brush = New SolidBrush(Color.Red)
     Public myBlackBrush As Brush = New SolidBrush(Color.Black)
 
-    Private Sub BootLoader_load(e As Object, r As EventArgs) Handles MyBase.Load
+    Private Sub BootLoader_load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim myDesktopPath As String = My.Computer.FileSystem.SpecialDirectories.Desktop
 
         With openHexFileDialog
@@ -22,11 +22,11 @@ Public Class BootLoader
 
     End Sub
 
-    Private Sub blCancelClick(e As Object, r As EventArgs) Handles blCancelButton.Click
+    Private Sub blCancelClick(sender As Object, e As EventArgs) Handles blCancelButton.Click
         Close()
     End Sub
 
-    Private Sub blBrowseClick(e As Object, r As EventArgs) Handles BrowseButton.Click
+    Private Sub blBrowseClick(sender As Object, e As EventArgs) Handles BrowseButton.Click
 
         openHexFileDialog.ShowDialog()
         ' If the dialog is cancelled, FileName keeps its previous value. With Multiselect on, only
@@ -39,7 +39,6 @@ Public Class BootLoader
     Private Sub bw_sendFirmware(sender As Object, e As System.ComponentModel.DoWorkEventArgs)
 
 
-        Dim worker As BackgroundWorker = CType(sender, BackgroundWorker)
         Dim rawFile As Object = File.ReadAllLines(firmwareFile)  ' this is an array of strings
         Dim totlen As Object = rawFile.Length
         Dim cnt As Integer = 0
@@ -88,11 +87,11 @@ Public Class BootLoader
 
     ' a progress method
     Private Sub bw_ProgressChanged(sender As Object, e As ProgressChangedEventArgs)
-        Dim fwCal As Graphics = fwTxComplete.CreateGraphics
+        Dim fwGraphics As Graphics = fwTxComplete.CreateGraphics
         fwTxComplete.Value = e.ProgressPercentage
         ' Text drawn through CreateGraphics is not kept, so the next repaint of the bar erases it.
-        fwCal.DrawString(e.ProgressPercentage.ToString() & " %", mySize10Font, myBlackBrush, 160, 2)
-        fwCal.Dispose()
+        fwGraphics.DrawString(e.ProgressPercentage.ToString() & " %", mySize10Font, myBlackBrush, 160, 2)
+        fwGraphics.Dispose()
 
     End Sub
 

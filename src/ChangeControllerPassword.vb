@@ -22,7 +22,7 @@ Public Class ChangeControllerPassword
             strPassword = strPassword & "0000"
         End If
 
-        GetData.strResponse(0) = CStr(GetData.writeComm(strPassword))
+        GetData.strResponse(0) = GetData.writeComm(strPassword)
 
         ' Only the reply "$c5" closes the dialog; any other reply keeps it open.
         If GetData.strResponse(0) = "$c5" Then

@@ -15,13 +15,13 @@ Public Class OutputRange
         Dim highFeetInches As Boolean = highOutRange.Text.Contains("'") And highOutRange.Text.IndexOf("'"c) < highOutRange.Text.IndexOf(Chr(34))
         If ((MainActivity.specialController.Equals("E1218")) And (MainActivity.unitsBox.SelectedIndex = 5) And (lowFeetInches Or highFeetInches)) Then
             'This is for the feet and inches command for low
-            Dim indexOfInch As Integer = lowOutRange.Text.IndexOf("'"c)
+            Dim posQuote As Integer = lowOutRange.Text.IndexOf("'"c)
             ' A value without the marks is taken as inches, as the warning says.
             Dim feetString As String = ""
             Dim inchString As String = lowOutRange.Text
             If lowFeetInches Then
-                feetString = lowOutRange.Text.Substring(0, indexOfInch)
-                inchString = lowOutRange.Text.Substring(indexOfInch + 1, lowOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
+                feetString = lowOutRange.Text.Substring(0, posQuote)
+                inchString = lowOutRange.Text.Substring(posQuote + 1, lowOutRange.Text.IndexOf(Chr(34)) - (posQuote + 1))
             End If
             ' Val reads a part that holds no number, such as an empty one, as 0.
             Dim feet As Integer = Val(feetString)
@@ -31,12 +31,12 @@ Public Class OutputRange
             strAO = strAO & inch.ToString().PadLeft(4, "0"c)
 
             'This is for the feet and inches command for high
-            indexOfInch = highOutRange.Text.IndexOf("'"c)
+            posQuote = highOutRange.Text.IndexOf("'"c)
             feetString = ""
             inchString = highOutRange.Text
             If highFeetInches Then
-                feetString = highOutRange.Text.Substring(0, indexOfInch)
-                inchString = highOutRange.Text.Substring(indexOfInch + 1, highOutRange.Text.IndexOf(Chr(34)) - (indexOfInch + 1))
+                feetString = highOutRange.Text.Substring(0, posQuote)
+                inchString = highOutRange.Text.Substring(posQuote + 1, highOutRange.Text.IndexOf(Chr(34)) - (posQuote + 1))
             End If
             feet = Val(feetString)
             inch = Val(inchString)
