@@ -16,16 +16,15 @@ Partial Public Class MainActivity
             updatingInfo = True
             Select Case btnHit
                 Case "rstRunTime1"
-                    ' CStr of a DialogResult gives its numeric value, and "6" is DialogResult.Yes.
-                    If CStr(MessageBox.Show("Are you sure you want to reset the Run Time Counter for Pump: 1?", "Reset Run Time?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = "6" Then
+                    If MessageBox.Show("Are you sure you want to reset the Run Time Counter for Pump: 1?", "Reset Run Time?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                         Call sendResetPump("1")
                     End If
                 Case "rstRunTime2"
-                    If CStr(MessageBox.Show("Are you sure you want to reset the Run Time Counter for Pump: 2?", "Reset Run Time?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = "6" Then
+                    If MessageBox.Show("Are you sure you want to reset the Run Time Counter for Pump: 2?", "Reset Run Time?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                         Call sendResetPump("2")
                     End If
                 Case "rstRunTime3"
-                    If CStr(MessageBox.Show("Are you sure you want to reset the Run Time Counter for Pump: 3?", "Reset Run Time?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)) = "6" Then
+                    If MessageBox.Show("Are you sure you want to reset the Run Time Counter for Pump: 3?", "Reset Run Time?", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
                         Call sendResetPump("3")
                     End If
             End Select
