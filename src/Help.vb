@@ -40,10 +40,9 @@ Public Class Help
         ' e.Node is the node that has just become selected. AfterSelect is raised only when the
         ' selection changes, so clicking the node that is already selected does not rewrite the
         ' text.
-        Dim AfterNodeSelected As String = e.Node.Text
         ' Option Compare Text at the top of this file makes these string comparisons ignore case.
         ' Under Option Compare Binary the node texts would have to match letter for letter.
-        Select Case AfterNodeSelected
+        Select Case e.Node.Text
             ' The root node holds the five tab topics as its children. Selecting it shows the same
             ' overview as at load.
             Case Is = "Model 430 Controller"
