@@ -835,10 +835,7 @@ Public Class GetData
             MainActivity.sendSetPointsBtn.Enabled = False
         End If
         If wasPolling Then
-            MainActivity.updateThreadStop = New ManualResetEvent(False)
-            MainActivity.updateThread = New Thread(AddressOf MainActivity.updateSettings)
-            MainActivity.updateThread.IsBackground = True
-            MainActivity.updateThread.Start()
+            MainActivity.StartPolling()
         End If
 
     End Sub

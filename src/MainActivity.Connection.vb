@@ -66,6 +66,17 @@ Partial Public Class MainActivity
     End Sub
 
     ''' <summary>
+    ''' Starts the polling thread, with a new stop event made for it before it runs, as a
+    ''' background thread so that it does not hold up Exit.
+    ''' </summary>
+    Public Sub StartPolling()
+        updateThreadStop = New ManualResetEvent(False)
+        updateThread = New Thread(AddressOf updateSettings)
+        updateThread.IsBackground = True
+        updateThread.Start()
+    End Sub
+
+    ''' <summary>
     ''' Runs on the UI thread and shows the last values the background thread read.
     ''' </summary>
     Private Sub refreshDisplay(sender As Object, e As EventArgs) Handles refreshTimer.Tick
@@ -347,10 +358,7 @@ Partial Public Class MainActivity
                 initialLoadComplete = True
 
                 'Start thread to get data from controller, with a stop event of its own
-                updateThreadStop = New ManualResetEvent(False)
-                updateThread = New Thread(AddressOf updateSettings)
-                updateThread.IsBackground = True
-                updateThread.Start()
+                StartPolling()
 
                 'Start timer to update data displayed in form from the last data received
                 refreshTimer.Interval = 1000

@@ -195,10 +195,7 @@ Partial Public Class MainActivity
 
         ' A fresh update thread is started after every command, with a new stop event made for
         ' it first.
-        updateThreadStop = New ManualResetEvent(False)
-        updateThread = New Thread(AddressOf updateSettings)
-        updateThread.IsBackground = True
-        updateThread.Start()
+        StartPolling()
 
     End Sub
     'Send a setting/command expecting a response
@@ -225,10 +222,7 @@ Partial Public Class MainActivity
         currentComPort.Close()
         writing = False
 
-        updateThreadStop = New ManualResetEvent(False)
-        updateThread = New Thread(AddressOf updateSettings)
-        updateThread.IsBackground = True
-        updateThread.Start()
+        StartPolling()
 
         Return strResponse(0)
 
